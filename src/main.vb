@@ -196,7 +196,7 @@ Public Class main
         SearchToolStripMenuItem.Enabled = False
         TestReportToolStripMenuItem.Enabled = False
         TestGroupToolStripMenuItem.Enabled = False
-        Call switchpanel(testreport)
+        Call switchpanel(testreportedit)
     End Sub
     Private Sub TestGroupToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles TestGroupToolStripMenuItem.Click
         CompanyInfoToolStripMenuItem.Enabled = False
