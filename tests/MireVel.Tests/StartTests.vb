@@ -1,0 +1,27 @@
+Public Class StartTests
+    Implements IDisposable
+
+    Private ReadOnly ws As New Workspace()
+
+    <Fact>
+    Public Sub LoginRefusesEmptyAndWrongAndLetsTheRightPairOn()
+        Dim login = MireVel.My.MyProject.Forms.LoginForm
+        login.Show()
+
+        login.UsernameTextBox.Text = "admin"
+        Assert.Equal({"Please Enter User Name and Password"}, MessageBoxes.Closing(Sub() login.OK.PerformClick()))
+        Assert.True(login.Visible)
+
+        login.PasswordTextBox.Text = "wrong"
+        Assert.Equal({"Wrong User Name or Password"}, MessageBoxes.Closing(Sub() login.OK.PerformClick()))
+        Assert.True(login.Visible)
+
+        login.PasswordTextBox.Text = "admin"
+        MessageBoxes.Closing(Sub() login.OK.PerformClick())
+        Assert.False(login.Visible)
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        ws.Dispose()
+    End Sub
+End Class
