@@ -32,14 +32,10 @@ Namespace Global.System.Data.OleDb
             Dim b As New DbConnectionStringBuilder() With {.ConnectionString = ConnectionString}
             Dim src As String = If(b.ContainsKey("Data Source"), b("Data Source").ToString().Replace("\", "/"), "")
             If src = "" OrElse Not File.Exists(src) Then Throw New FileNotFoundException("Could not find file '" & src & "'.")
-            If b.ContainsKey("Extended Properties") AndAlso b("Extended Properties").ToString().IndexOf("Excel", StringComparison.OrdinalIgnoreCase) >= 0 Then
-                Db = New SqliteConnection("Data Source=:memory:")
-                Db.Open()
-                LoadWorkbook(src)
-            Else
-                Db = New SqliteConnection("Data Source=" & src)
-                Db.Open()
-            End If
+            Dim excel As Boolean = b.ContainsKey("Extended Properties") AndAlso b("Extended Properties").ToString().IndexOf("Excel", StringComparison.OrdinalIgnoreCase) >= 0
+            Db = New SqliteConnection("Data Source=" & If(excel, ":memory:", src))
+            Db.Open()
+            If excel Then LoadWorkbook(src)
         End Sub
 
         Private Sub LoadWorkbook(path As String)
