@@ -59,7 +59,6 @@ Partial Class testreportedit
         Me.MenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ExitToolStripMenuItem, Me.ToolStripMenuItem1, Me.EToolStripMenuItem})
         Me.MenuStrip1.Location = New System.Drawing.Point(0, 0)
         Me.MenuStrip1.Name = "MenuStrip1"
-        Me.MenuStrip1.RenderMode = System.Windows.Forms.ToolStripRenderMode.System
         Me.MenuStrip1.RightToLeft = System.Windows.Forms.RightToLeft.No
         Me.MenuStrip1.Size = New System.Drawing.Size(1224, 38)
         Me.MenuStrip1.TabIndex = 54
@@ -208,7 +207,7 @@ Partial Class testreportedit
         Me.TableLayoutPanel1.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 82.25!))
         Me.TableLayoutPanel1.Controls.Add(Me.ComboBox1, 0, 0)
         Me.TableLayoutPanel1.Controls.Add(Me.DataGridView1, 1, 0)
-        Me.TableLayoutPanel1.Controls.Add(Me.DataGridView3, 1, 1)
+        Me.TableLayoutPanel1.Controls.Add(Me.DataGridView3, 0, 2)
         Me.TableLayoutPanel1.Controls.Add(Me.Label2, 1, 1)
         Me.TableLayoutPanel1.Location = New System.Drawing.Point(12, 138)
         Me.TableLayoutPanel1.Name = "TableLayoutPanel1"
