@@ -1,0 +1,3 @@
+Public Class BillManual
+
+End Class
