@@ -35,6 +35,6 @@ Public Class key_generator
     End Sub
 
     Private Sub btnregister_Click(sender As Object, e As EventArgs) Handles btnregister.Click
-        frmRegistration.Show()
+        frmtrial.Show()
     End Sub
 End Class
