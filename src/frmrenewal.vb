@@ -10,11 +10,11 @@ Public Class frmrenewal
         manager = New ActivationManager(LicenseKeys.PublicKeyXml)
 
         getdetail()
-        txtstartdate.Text = DateTime.Now.ToString("dd/MM/yyyy")
+        txtstartdate.Value = DateTime.Today
         Dim currentYear As Integer = DateTime.Now.Year
         ' Display only: in 2025 this shows 31/12/2025.
         Dim expdate As New DateTime(currentYear, 12, 31)
-        txtexpdate.Text = expdate.ToString("dd/MM/yyyy")
+        txtexpdate.Value = expdate
         ' Activate stays off until a system ID has been fetched.
         btnGenerate.Enabled = False
     End Sub
