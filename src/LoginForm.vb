@@ -7,6 +7,7 @@ Public Class LoginForm
         End If
         If UsernameTextBox.Text = My.Settings.username And PasswordTextBox.Text = My.Settings.password Then
             Me.Hide()
+            main.Show()
         Else
             MessageBox.Show("Wrong User Name or Password")
             PasswordTextBox.Clear()

@@ -8,7 +8,7 @@ Public Class main
     Private SQL As New Class1
     Dim cmd As OleDbCommand
     Dim manager As ActivationManager
-    Private Sub main_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub main_Load(sender As Object, e As EventArgs) Handles MyBase.Shown
         UpdateLicenseDays()
         vdays()
         companydetail()
