@@ -17,8 +17,12 @@ Public Class StartTests
         Assert.True(login.Visible)
 
         login.PasswordTextBox.Text = "admin"
-        MessageBoxes.Closing(Sub() login.OK.PerformClick())
+        Dim texts = MessageBoxes.Closing(Sub() login.OK.PerformClick())
         Assert.False(login.Visible)
+        ' main opens, and without a licence signed by the vendor it sends the user to frmrenewal.
+        Assert.Equal("License not found.", texts.Last())
+        Assert.False(MireVel.My.MyProject.Forms.main.Visible)
+        Assert.True(MireVel.My.MyProject.Forms.frmrenewal.Visible)
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
