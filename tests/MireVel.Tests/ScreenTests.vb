@@ -183,6 +183,25 @@ Public Class ScreenTests
         Assert.Equal({"HB 10 L", "WBC 12 H", "HIV Reactive +"}, shown)
     End Sub
 
+    <Fact>
+    Public Sub CompanySettingsLoadAndSaveAddingMissingBasic1Columns()
+        Query("INSERT INTO basic (com_name, proprietor) VALUES ('Citylab', 'Dr Old'); ALTER TABLE Basic1 DROP COLUMN logo2")
+        Dim co = F.Company
+        Dim loaded As String = Nothing
+        Dim texts = MessageBoxes.Closing(
+            Sub() InDialog(co, Sub() F.main.CompanyInfoToolStripMenuItem.PerformClick(),
+                           Sub()
+                               loaded = co.txtproprietor.Text & " " & co.txtreport.Text
+                               co.txtproprietor.Text = "Dr New"
+                               co.txtreport.Text = "Lab2"
+                               co.txtLogo2Path.Text = "seal.png"
+                               co.UPDATEToolStripMenuItem.PerformClick()
+                           End Sub))
+        Assert.Equal("Dr Old Default", loaded)
+        Assert.Equal({"Updated!"}, texts)
+        Assert.Equal("Dr New;Lab2|seal.png", Query("select proprietor from basic; select rptname, logo2 from Basic1"))
+    End Sub
+
     Public Sub Dispose() Implements IDisposable.Dispose
         ws.Dispose()
     End Sub
