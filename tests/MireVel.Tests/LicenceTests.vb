@@ -1,6 +1,5 @@
 Imports System.Security.Cryptography
 Imports System.Text
-Imports System.Xml
 Imports MireVel
 
 ''' <summary>
@@ -86,16 +85,71 @@ Public Class LicenceTests
     End Sub
 
     <Fact>
-    Public Sub ResetDays365IsReadByMainsRules()
-        Directory.CreateDirectory(folder)
-        File.WriteAllText(daysPath, "<para><totdays>MA==</totdays><lastcheck>MjAwMC0wMS0wMQ==</lastcheck></para>")
-        Days_Calculation.ResetDays365()
-        ' main.UpdateLicenseDays: each node's text is Base64 of UTF-8.
-        Dim doc As New XmlDocument()
-        doc.Load(daysPath)
-        Dim decode = Function(xpath As String) Encoding.UTF8.GetString(Convert.FromBase64String(doc.SelectSingleNode(xpath).InnerText))
-        Assert.Equal(365, Integer.Parse(decode("//totdays")))
-        Assert.Equal(Date.Today, Date.Parse(decode("//lastcheck")))
+    Public Sub ResetDays365IsReadByMain()
+        Using ws As New Workspace()
+            AddCompany()
+            If File.Exists(licPath) Then File.Delete(licPath)
+            Directory.CreateDirectory(folder)
+            ' No days left, last counted long ago.
+            File.WriteAllText(daysPath, "<para><totdays>MA==</totdays><lastcheck>MjAwMC0wMS0wMQ==</lastcheck></para>")
+            Days_Calculation.ResetDays365()
+            ' main counts the days (UpdateLicenseDays, vdays, val) before its licence check.
+            Assert.Equal({"License not found."}, MessageBoxes.Closing(Sub() MireVel.My.MyProject.Forms.main.Show()))
+            Assert.Equal("365", MireVel.My.MyProject.Forms.main.totdays.Text)
+        End Using
+    End Sub
+
+    ' Answers each OpenFileDialog the action shows with the given file, and keeps the messages.
+    Private Shared Function Picking(file As String, action As Action) As List(Of String)
+        Dim timer As New Timer With {.Interval = 50}
+        AddHandler timer.Tick,
+            Sub()
+                For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
+                    If f.GetType().FullName = "System.Windows.Forms.CommonDialog+DialogForm" AndAlso f.Visible Then
+                        f.Controls.OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = file
+                        f.Controls.OfType(Of Button)().First(Function(b) b.Text = "Open").PerformClick()
+                    End If
+                Next
+            End Sub
+        timer.Start()
+        Try
+            Return MessageBoxes.Closing(action)
+        Finally
+            timer.Stop()
+            timer.Dispose()
+        End Try
+    End Function
+
+    ' The company row the Company screen keeps in basic (OleDb reached through MireVel's assembly).
+    Private Shared Sub AddCompany()
+        Dim db As New Class1()
+        Dim cmd As Object = Activator.CreateInstance(db.GetType().Assembly.GetType("System.Data.OleDb.OleDbCommand"), "INSERT INTO basic (com_name) VALUES ('Acme Lab')", db.con)
+        db.con.Open()
+        cmd.ExecuteNonQuery()
+        db.con.Close()
+    End Sub
+
+    <Fact>
+    Public Sub RenewalRefusesAFileWithoutTheTwoLinesAndAWrongSignatureChangingNothing()
+        Using ws As New Workspace()
+            AddCompany()
+            Dim renewal = MireVel.My.MyProject.Forms.frmrenewal
+            Assert.Empty(MessageBoxes.Closing(Sub() renewal.Show()))
+            Assert.Equal("Acme Lab", renewal.txtname.Text)
+            renewal.btngetid.PerformClick()
+            Assert.Equal(manager.GetCpuId(), renewal.txtproductid.Text)
+
+            Dim activate = CType(renewal.Controls("btnGenerate"), Button)
+            Dim picked = Path.Combine(ws.Folder, "licence.dat")
+            File.WriteAllText(picked, "LICENSE_DATA=only the data")
+            Assert.Equal({"Invalid license file format."}, Picking(picked, Sub() activate.PerformClick()))
+            Dim lic = Licence("Acme Lab", renewal.txtproductid.Text, Date.Today.AddDays(365))
+            File.WriteAllLines(picked, {"LICENSE_DATA=" & lic(0), "SIGNATURE=" & lic(1)})
+            Assert.Equal({"License signature invalid."}, Picking(picked, Sub() activate.PerformClick()))
+            For Each p In saved
+                Assert.Equal(p.Value, If(File.Exists(p.Key), File.ReadAllBytes(p.Key), Nothing))
+            Next
+        End Using
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
