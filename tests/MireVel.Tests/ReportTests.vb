@@ -1,70 +1,117 @@
-Imports System.Diagnostics
+Imports System.Reflection
 Imports System.Text
 
 ''' <summary>
-''' The report PDFs (GeneratePDFSample1, GeneratePDF_WLH, GeneratePDF through rpt/Default.rdlc)
-''' for a registration with readings in two categories. None of the three compresses its
-''' content streams, so their text is read from the file as it stands.
+''' The report PDFs from report_form's three buttons, and the bill and its invoice in bill_generate,
+''' for a registration made through the screens, reached as main's Search opens them. Each PDF goes
+''' to the generator's default path in the temp folder; none compresses its content streams, so
+''' their text is read from the file as it stands. Opening the PDF fails here and shows a message,
+''' which the test closes.
 ''' </summary>
 Public Class ReportTests
     Implements IDisposable
 
     Private ReadOnly ws As New Workspace()
-    Private ReadOnly SQL As New MireVel.Class1
+    Private ReadOnly F As MireVel.My.MyProject.MyForms = MireVel.My.MyProject.Forms
 
-    Private Sub Exec(query As String)
-        Dim p = Process.Start(New ProcessStartInfo("sqlite3", """D:/LabDatabase/LabData.accdb"" """ & query & """") With {.UseShellExecute = False})
-        p.WaitForExit()
-        Assert.Equal(0, p.ExitCode)
+    Public Sub New()
+        MessageBoxes.Closing(Sub() F.main.Show())
     End Sub
 
-    Private Function Pdf(generate As Action(Of String)) As String
-        Dim out = Path.Combine(ws.Folder, "report.pdf")
-        File.Delete(out)
-        generate(out)
-        Return File.ReadAllText(out, Encoding.GetEncoding(28591))
+    Private Shared Function Temp(name As String) As String
+        Return Path.Combine(Path.GetTempPath(), name)
     End Function
 
-    ' The registration is written straight into the database: Patient_Entry and testreportedit
-    ' are not in this build yet.
-    Private Sub Registration()
-        Exec("INSERT INTO basic (com_name, com_last, address) VALUES ('Citylab', 'Diagnostics', '1 Main Road')")
-        Exec("INSERT INTO report_master (Sample_ID, cust_name, age, sex, r_date) VALUES ('S-7', 'Asha Rao', '34', 'Female', 'Monday, 1 June 2026')")
-        Exec("INSERT INTO report_detail (reg_no, cd_id, cat_name, test, reading, NR, flag, low, high) VALUES (1, 1, 'Haematology', 'Haemoglobin', '9.5', '12-16', 'L', '12', '16')")
-        Exec("INSERT INTO report_detail (reg_no, cd_id, cat_name, test, reading, NR, flag, low, high) VALUES (1, 2, 'Biochemistry', 'Glucose', '182', '70-110', 'H', '70', '110')")
-    End Sub
+    ''' <summary>The text of the PDF at file that click writes, closing the messages it shows (Yes to a question).</summary>
+    Private Shared Function Pdf(file As String, click As Action) As String
+        IO.File.Delete(file)
+        MessageBoxes.Answering(DialogResult.Yes, click)
+        Return IO.File.ReadAllText(file, Encoding.GetEncoding(28591))
+    End Function
 
     <Fact>
     Public Sub EachReportHoldsThePatientTheReadingsAndTheirFlags()
-        Registration()
+        Query("insert into basic (com_name, com_last, address) values ('Citylab', 'Diagnostics', '1 Main Road'); insert into category(cat_name) values ('Haematology'), ('Biochemistry'); insert into category_details(cat_name, test, NR, low, high) values ('Haematology', 'Haemoglobin', '12-16', '12', '16'), ('Biochemistry', 'Glucose', '70-110', '70', '110')")
+        MessageBoxes.Closing(Sub() Register("Asha Rao"))
+        F.main.SearchToolStripMenuItem.PerformClick()
+        ClickRow(F.searchform.DataGridView1, 0)
+        F.searchform.ReportToolStripMenuItem.PerformClick()
+        Dim r = F.testreportedit
+        r.DataGridView1.Rows(0).Cells(4).Value = "9.5"
+        r.ComboBox1.SelectedIndex = 1
+        r.DataGridView1.Rows(0).Cells(4).Value = "182"
+        MessageBoxes.Closing(Sub() r.ExitToolStripMenuItem.PerformClick())
+        F.searchform.ReportToolStripMenuItem.PerformClick()
+        F.testreportedit.ToolStripMenuItem1.PerformClick()
+        Dim rf = F.report_form
 
-        Dim withHead = Pdf(Sub(out) MireVel.GeneratePDFSample1.Run(SQL, "1", out, False))
+        Dim withHead = Pdf(Temp("Sample1_1.pdf"), Sub() rf.Button1.PerformClick())
         For Each s In {"(Citylab) Tj", "(Patient Name: Asha Rao) Tj", "(Haemoglobin) Tj", "(9.5) Tj", "(L) Tj", "(182) Tj", "(H) Tj"}
             Assert.Contains(s, withHead)
         Next
 
-        Dim noHead = Pdf(Sub(out) MireVel.GeneratePDF_WLH.Run(SQL, "1", out, False))
+        Dim noHead = Pdf(Temp("Sample1_1.pdf"), Sub() rf.Button2.PerformClick())
         For Each s In {"(Patient Name: Asha Rao) Tj", "(Haemoglobin) Tj", "(9.5) Tj", "(L) Tj", "(182) Tj", "(H) Tj"}
             Assert.Contains(s, noHead)
         Next
         Assert.DoesNotContain("Citylab", noHead)
 
-        Dim layout = Pdf(Sub(out) MireVel.GeneratePDF.Run(SQL, "1", out, False))
+        Dim layout = Pdf(Temp("1.pdf"), Sub() rf.Button3.PerformClick())
         For Each s In {"com_name: Citylab", "cust_name: Asha Rao", "test: Haemoglobin", "reading: 9.5", "flag: L", "reading: 182", "flag: H"}
             Assert.Contains(s, layout)
         Next
+
+        ' A layout named in Company with no file under rpt/ is an error message, not a crash.
+        Query("update Basic1 set rptname = 'Missing'")
+        Dim texts = MessageBoxes.Closing(Sub() rf.Button3.PerformClick())
+        Assert.Contains("Missing.rdlc", Assert.Single(texts))
     End Sub
 
     <Fact>
     Public Sub LayoutReportWithoutSettingsRowSaysReportConfigNotFound()
-        Registration()
-        Exec("DELETE FROM Basic1")
-        Dim ex = Assert.Throws(Of Exception)(Sub() MireVel.GeneratePDF.Run(SQL, "1", Path.Combine(ws.Folder, "report.pdf"), False))
+        MessageBoxes.Closing(Sub() Register("Asha Rao"))
+        Query("DELETE FROM Basic1")
+        Dim out = Path.Combine(ws.Folder, "report.pdf")
+        Dim ex = Assert.Throws(Of Exception)(Sub() MireVel.GeneratePDF.Run(New MireVel.Class1, "1", out, False))
         Assert.Equal("Report config not found", ex.Message)
-        Assert.False(File.Exists(Path.Combine(ws.Folder, "report.pdf")))
+        Assert.False(File.Exists(out))
+    End Sub
+
+    <Fact>
+    Public Sub BillTakesTestsAPriceChangedAfterUnlockAndADeleteIntoTheInvoice()
+        Query("insert into billtest(test, category, price) values ('Haemoglobin', 'Haematology', 200), ('Glucose', 'Biochemistry', 150), ('Lipid Profile', 'Biochemistry', 600)")
+        MessageBoxes.Closing(Sub() Register("Asha Rao"))
+        F.main.SearchToolStripMenuItem.PerformClick()
+        ClickRow(F.searchform.DataGridView1, 0)
+        Dim b = F.bill_generate
+        Dim invoice = Pdf(Temp("1.pdf"),
+            Sub() InDialog(b, Sub() F.searchform.BillToolStripMenuItem.PerformClick(),
+                Sub()
+                    For i = 0 To 2
+                        b.ComboBox1.SelectedIndex = i
+                        b.Button1.PerformClick()
+                        b.Button2.PerformClick()
+                    Next
+                    InDialog(F.frmlock, Sub() b.EditToolStripMenuItem.PerformClick(),
+                             Sub()
+                                 F.frmlock.txtunlock.Text = "1234"
+                                 F.frmlock.btnunlock.PerformClick()
+                             End Sub)
+                    b.DataGridView1.Rows(1).Cells(5).Value = 175
+                    b.ToolStripMenuItem2.PerformClick()
+                    GetType(DataGridView).GetMethod("OnRowHeaderMouseDoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(b.DataGridView1, {New DataGridViewCellMouseEventArgs(-1, 2, 0, 0, New MouseEventArgs(MouseButtons.Left, 2, 0, 0, 0))})
+                    b.PrintInvoiceToolStripMenuItem.PerformClick()
+                End Sub))
+        For Each s In {"cust_name: Asha Rao", "test: Haemoglobin", "price: 200", "test: Glucose", "price: 175"}
+            Assert.Contains(s, invoice)
+        Next
+        Assert.DoesNotContain("price: 150", invoice)
+        Assert.DoesNotContain("Lipid Profile", invoice)
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
+        File.Delete(Temp("1.pdf"))
+        File.Delete(Temp("Sample1_1.pdf"))
         ws.Dispose()
     End Sub
 End Class

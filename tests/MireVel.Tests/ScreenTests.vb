@@ -1,6 +1,3 @@
-Imports System.Diagnostics
-Imports System.Reflection
-
 ''' <summary>
 ''' The lab screens as main opens them: Patient_Entry, searchform with frmlock, testgroup with
 ''' Add_Category and add_test, and testreportedit. main is shown first, as the program shows it:
@@ -15,43 +12,6 @@ Public Class ScreenTests
 
     Public Sub New()
         MessageBoxes.Closing(Sub() F.main.Show())
-    End Sub
-
-    ''' <summary>The database's answer as sqlite3 prints it, rows on lines, fields split by |.</summary>
-    Private Function Query(sql As String) As String
-        Dim p = Process.Start(New ProcessStartInfo("sqlite3", "D:/LabDatabase/LabData.accdb """ & sql & """") With {
-            .UseShellExecute = False, .RedirectStandardOutput = True, .WorkingDirectory = ws.Folder})
-        Dim text = p.StandardOutput.ReadToEnd().Trim()
-        p.WaitForExit()
-        Return text.Replace(vbLf, ";")
-    End Function
-
-    ''' <summary>Shows a modal dialog through open, and runs steps in it once it shows; steps close it.</summary>
-    Private Shared Sub InDialog(dialog As Form, open As Action, steps As Action)
-        Dim t As New Timer With {.Interval = 50}
-        AddHandler t.Tick, Sub()
-                               If dialog.Visible Then
-                                   t.Stop()
-                                   steps()
-                               End If
-                           End Sub
-        t.Start()
-        open()
-        t.Stop()
-    End Sub
-
-    Private Shared Sub ClickRow(grid As DataGridView, row As Integer)
-        GetType(DataGridView).GetMethod("OnCellClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(grid, {New DataGridViewCellEventArgs(0, row)})
-    End Sub
-
-    Private Sub Register(name As String)
-        Dim pe = F.Patient_Entry
-        InDialog(pe, Sub() F.main.ToolStripMenuItem2.PerformClick(),
-                 Sub()
-                     pe.txtname.Text = name
-                     pe.btnsave.PerformClick()
-                     pe.btnclose.PerformClick()
-                 End Sub)
     End Sub
 
     <Fact>

@@ -1,0 +1,44 @@
+Imports System.Diagnostics
+Imports System.Reflection
+
+''' <summary>Steps the screen tests share: the database's answer, a modal dialog, a grid click, a registration.</summary>
+Public Module Screens
+
+    ''' <summary>The database's answer as sqlite3 prints it, rows on lines (joined by ;), fields split by |.</summary>
+    Public Function Query(sql As String) As String
+        Dim p = Process.Start(New ProcessStartInfo("sqlite3", "D:/LabDatabase/LabData.accdb """ & sql & """") With {
+            .UseShellExecute = False, .RedirectStandardOutput = True})
+        Dim text = p.StandardOutput.ReadToEnd().Trim()
+        p.WaitForExit()
+        Return text.Replace(vbLf, ";")
+    End Function
+
+    ''' <summary>Shows a modal dialog through open, and runs steps in it once it shows; steps close it.</summary>
+    Public Sub InDialog(dialog As Form, open As Action, steps As Action)
+        Dim t As New Timer With {.Interval = 50}
+        AddHandler t.Tick, Sub()
+                               If dialog.Visible Then
+                                   t.Stop()
+                                   steps()
+                               End If
+                           End Sub
+        t.Start()
+        open()
+        t.Stop()
+    End Sub
+
+    Public Sub ClickRow(grid As DataGridView, row As Integer)
+        GetType(DataGridView).GetMethod("OnCellClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(grid, {New DataGridViewCellEventArgs(0, row)})
+    End Sub
+
+    ''' <summary>A registration saved through main's Entry item (Patient_Entry).</summary>
+    Public Sub Register(name As String)
+        Dim pe = MireVel.My.MyProject.Forms.Patient_Entry
+        InDialog(pe, Sub() MireVel.My.MyProject.Forms.main.ToolStripMenuItem2.PerformClick(),
+                 Sub()
+                     pe.txtname.Text = name
+                     pe.btnsave.PerformClick()
+                     pe.btnclose.PerformClick()
+                 End Sub)
+    End Sub
+End Module
