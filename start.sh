@@ -9,4 +9,8 @@ mkdir -p "$work/D:/LabDatabase"
 db="$work/D:/LabDatabase/LabData.accdb"
 [ -f "$db" ] || sqlite3 "$db" < "$here/src/LabData.sql"
 cd "$work"
-exec mono "$here/src/bin/Debug/net48/MireVel.exe"
+# Mono takes its culture from LC_ALL, else LANG; where neither names one, the US English that the
+# code's date forms are written for.
+culture=()
+case "${LC_ALL:-${LANG:-}}" in ''|C|C.*|POSIX) culture=(LC_ALL=en_US.UTF-8) ;; esac
+exec env "${culture[@]}" mono "$here/src/bin/Debug/net48/MireVel.exe"

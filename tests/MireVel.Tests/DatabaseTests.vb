@@ -67,20 +67,8 @@ Public Class DatabaseTests
             New Object() {"S9", "HB", 10, finish},
             New Object() {"S1", "WBC", Nothing, finish}})
 
-        ' loaddata asks for the workbook with an OpenFileDialog: a timer types the path and clicks Open.
-        Dim picker As New Timer With {.Interval = 50}
-        AddHandler picker.Tick,
-            Sub()
-                For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
-                    If f.GetType().Name = "DialogForm" AndAlso f.Visible Then
-                        f.Controls.OfType(Of ComboBox)().First(Function(c) c.GetType() Is GetType(ComboBox) AndAlso c.DropDownStyle = ComboBoxStyle.DropDown).Text = book
-                        f.Controls.OfType(Of Button)().First(Function(b) b.Text = "Open").PerformClick()
-                    End If
-                Next
-            End Sub
-        picker.Start()
-        Dim texts = MessageBoxes.Closing(Sub() Call New MireVel.loaddata().Execute(New Form(), New MireVel.Class1()))
-        picker.Dispose()
+        ' loaddata asks for the workbook with an OpenFileDialog.
+        Dim texts = Screens.Picking(book, Sub() Call New MireVel.loaddata().Execute(New Form(), New MireVel.Class1()))
 
         Assert.Equal({String.Join(Environment.NewLine, "Data import completed.", "Total rows: 4", "Matched Sample/Date: 2", "Inserted: 1",
                                   "Skipped (no match): 1", "Skipped (duplicate): 1", "Errors: 0")}, texts)

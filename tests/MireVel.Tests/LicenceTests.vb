@@ -99,27 +99,6 @@ Public Class LicenceTests
         End Using
     End Sub
 
-    ' Answers each OpenFileDialog the action shows with the given file, and keeps the messages.
-    Private Shared Function Picking(file As String, action As Action) As List(Of String)
-        Dim timer As New Timer With {.Interval = 50}
-        AddHandler timer.Tick,
-            Sub()
-                For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
-                    If f.GetType().FullName = "System.Windows.Forms.CommonDialog+DialogForm" AndAlso f.Visible Then
-                        f.Controls.OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = file
-                        f.Controls.OfType(Of Button)().First(Function(b) b.Text = "Open").PerformClick()
-                    End If
-                Next
-            End Sub
-        timer.Start()
-        Try
-            Return MessageBoxes.Closing(action)
-        Finally
-            timer.Stop()
-            timer.Dispose()
-        End Try
-    End Function
-
     ' The company row the Company screen keeps in basic (OleDb reached through MireVel's assembly).
     Private Shared Sub AddCompany()
         Dim db As New Class1()
