@@ -25,7 +25,7 @@ Public Class Company
 
     ''' <summary>
     ''' Adds any missing settings columns to Basic1 so that databases created before these fields
-    ''' still load and save. Errors are swallowed, and the connection is always closed.
+    ''' still load and save. An error is shown, and the connection is always closed.
     ''' </summary>
     Private Sub CheckAndAddColumns()
         Try
@@ -74,12 +74,13 @@ Public Class Company
                 Catch
                     ' Column doesn't exist, add it
                     Dim addColumnCmd As New OleDbCommand("ALTER TABLE Basic1 ADD COLUMN " & col.Key & " " & col.Value, SQL.con)
-                    ' If this ALTER throws, the outer Catch ends the loop quietly, and the
-                    ' remaining columns in the list are not added.
+                    ' If this ALTER throws, the outer Catch ends the loop and shows the error,
+                    ' and the remaining columns in the list are not added.
                     addColumnCmd.ExecuteNonQuery()
                 End Try
             Next
         Catch ex As Exception
+            MsgBox(ex.Message)
         Finally
             SQL.con.Close()
         End Try
@@ -160,6 +161,9 @@ Public Class Company
                 com_font_factor_other.Text = If(IsDBNull(reader("com_font_factor_other")), "18", reader("com_font_factor_other").ToString())
                 ' Load logo image if available
                 Dim logoPath As String = If(IsDBNull(reader("logo")), "", reader("logo").ToString())
+                ' The stored name is kept even when its file is missing or cannot be read, so the
+                ' next UPDATE writes it back as it was.
+                txtLogoPath.Text = logoPath
                 If Not String.IsNullOrEmpty(logoPath) Then
                     ' The database holds only a file name, resolved under the Images folder next
                     ' to the executable. btnBrowseLogo stores names in the same form.
@@ -167,12 +171,8 @@ Public Class Company
                     If File.Exists(fullPath) Then
                         Try
                             Using fs As New FileStream(fullPath, FileMode.Open, FileAccess.Read)
-                                picLogo.Image = Image.FromStream(fs)
+                                picLogo.Image = New Bitmap(Image.FromStream(fs))
                             End Using
-                            ' The file name is kept only when the image loads. Otherwise
-                            ' txtLogoPath stays empty, and the next UPDATE writes an empty logo
-                            ' name back to the database.
-                            txtLogoPath.Text = logoPath
                         Catch ex As Exception
                         End Try
                     End If
@@ -180,16 +180,14 @@ Public Class Company
 
                 ' Load second logo image if available
                 Dim logo2Path As String = If(IsDBNull(reader("logo2")), "", reader("logo2").ToString())
+                txtLogo2Path.Text = logo2Path
                 If Not String.IsNullOrEmpty(logo2Path) Then
                     Dim fullPath2 As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Images", logo2Path)
                     If File.Exists(fullPath2) Then
                         Try
                             Using fs2 As New FileStream(fullPath2, FileMode.Open, FileAccess.Read)
-                                picLogo2.Image = Image.FromStream(fs2)
+                                picLogo2.Image = New Bitmap(Image.FromStream(fs2))
                             End Using
-                            ' Same rule as logo: if the load fails, the next UPDATE stores an
-                            ' empty logo2.
-                            txtLogo2Path.Text = logo2Path
                         Catch ex As Exception
                         End Try
                     End If
@@ -212,12 +210,15 @@ Public Class Company
         odbcommand.Parameters.AddWithValue("@contact2", txtmob.Text)
         odbcommand.Parameters.AddWithValue("@email", txtemail.Text)
         odbcommand.Parameters.AddWithValue("@address", txtaddress.Text)
-        ' CInt throws on an empty or non-numeric hidden ID. The caller's empty Catch then swallows
-        ' that error.
+        ' CInt throws on an empty or non-numeric hidden ID. The caller's Catch then shows that
+        ' error.
         odbcommand.Parameters.AddWithValue("@ID", CInt(txtid.Text))
         SQL.con.Open()
-        odbcommand.ExecuteNonQuery()
-        SQL.con.Close()
+        Try
+            odbcommand.ExecuteNonQuery()
+        Finally
+            SQL.con.Close()
+        End Try
     End Sub
 
     Private Sub updatetag()
@@ -241,31 +242,35 @@ logo=?, logo2=? Where ID=?", SQL.con)
         odbcommand3.Parameters.AddWithValue("@rptname", txtreport.Text)
         odbcommand3.Parameters.AddWithValue("@rptname1", txtrptwithout.Text)
         odbcommand3.Parameters.AddWithValue("@com_font_name", txtcomfontname.Text)
-        ' Val reads leading digits with "." as the decimal point. "12abc" gives 12, and empty or
-        ' non-numeric text gives 0.
-        odbcommand3.Parameters.AddWithValue("@com_font_size", Val(txtcomfontsize.Text))
+        ' Val reads leading digits with "." as the decimal point, so the comma that some cultures
+        ' show in a size is turned into "." first. "12abc" gives 12, and empty or non-numeric text
+        ' gives 0.
+        odbcommand3.Parameters.AddWithValue("@com_font_size", Val(txtcomfontsize.Text.Replace(",", ".")))
         odbcommand3.Parameters.AddWithValue("@com_font_bold", chkcombold.Checked)
         odbcommand3.Parameters.AddWithValue("@com_font_italic", chkcomitalic.Checked)
         odbcommand3.Parameters.AddWithValue("@com_font_color", txtcomfontcolor.Text)
-        odbcommand3.Parameters.AddWithValue("@com_font_factor", Val(com_font_factor.Text))
+        odbcommand3.Parameters.AddWithValue("@com_font_factor", Val(com_font_factor.Text.Replace(",", ".")))
         odbcommand3.Parameters.AddWithValue("@com_font_name_last", txtcomfontname_last.Text)
-        odbcommand3.Parameters.AddWithValue("@com_font_size_last", Val(txtcomfontsize_last.Text))
+        odbcommand3.Parameters.AddWithValue("@com_font_size_last", Val(txtcomfontsize_last.Text.Replace(",", ".")))
         odbcommand3.Parameters.AddWithValue("@com_font_bold_last", chkcombold_last.Checked)
         odbcommand3.Parameters.AddWithValue("@com_font_italic_last", chkcomitalic_last.Checked)
         odbcommand3.Parameters.AddWithValue("@com_font_color_last", txtcomfontcolor_last.Text)
-        odbcommand3.Parameters.AddWithValue("@com_font_factor_last", Val(com_font_factor_last.Text))
+        odbcommand3.Parameters.AddWithValue("@com_font_factor_last", Val(com_font_factor_last.Text.Replace(",", ".")))
         odbcommand3.Parameters.AddWithValue("@com_font_name_other", txtcomfontname_other.Text)
-        odbcommand3.Parameters.AddWithValue("@com_font_size_other", Val(txtcomfontsize_other.Text))
+        odbcommand3.Parameters.AddWithValue("@com_font_size_other", Val(txtcomfontsize_other.Text.Replace(",", ".")))
         odbcommand3.Parameters.AddWithValue("@com_font_bold_other", chkcombold_other.Checked)
         odbcommand3.Parameters.AddWithValue("@com_font_italic_other", chkcomitalic_other.Checked)
         odbcommand3.Parameters.AddWithValue("@com_font_color_other", txtcomfontcolor_other.Text)
-        odbcommand3.Parameters.AddWithValue("@com_font_factor_other", Val(com_font_factor_other.Text))
+        odbcommand3.Parameters.AddWithValue("@com_font_factor_other", Val(com_font_factor_other.Text.Replace(",", ".")))
         odbcommand3.Parameters.AddWithValue("@logo", txtLogoPath.Text)
         odbcommand3.Parameters.AddWithValue("@logo2", txtLogo2Path.Text)
         odbcommand3.Parameters.AddWithValue("@ID", CInt(txtid1.Text))
         SQL.con.Open()
-        odbcommand3.ExecuteNonQuery()
-        SQL.con.Close()
+        Try
+            odbcommand3.ExecuteNonQuery()
+        Finally
+            SQL.con.Close()
+        End Try
     End Sub
 
     Private Sub btnBrowseLogo_Click(sender As Object, e As EventArgs) Handles btnBrowseLogo.Click
@@ -296,7 +301,7 @@ logo=?, logo2=? Where ID=?", SQL.con)
 
                 ' Now load from NEW path
                 Using fs As New FileStream(destinationPath, FileMode.Open, FileAccess.Read)
-                    picLogo.Image = Image.FromStream(fs)
+                    picLogo.Image = New Bitmap(Image.FromStream(fs))
                 End Using
 
                 ' Store ONLY filename (better for DB)
@@ -331,7 +336,7 @@ logo=?, logo2=? Where ID=?", SQL.con)
                 End If
 
                 Using fs As New FileStream(destinationPath, FileMode.Open, FileAccess.Read)
-                    picLogo2.Image = Image.FromStream(fs)
+                    picLogo2.Image = New Bitmap(Image.FromStream(fs))
                 End Using
 
                 txtLogo2Path.Text = fileName
@@ -347,12 +352,12 @@ logo=?, logo2=? Where ID=?", SQL.con)
         If ColorDialog1.ShowDialog() = DialogResult.OK Then
             Dim selectedColor As Color = ColorDialog1.Color
             ' Each channel is scaled to 0..1 with two decimals. For example, R=255, G=128, B=64
-            ' gives "1 0.5 0.25", the same space-separated form as the "0 0 0" default. The
-            ' interpolated string uses the current culture's decimal separator.
+            ' gives "1 0.5 0.25", the same space-separated form as the "0 0 0" default, written with
+            ' "." in every culture, as the PDF's rg operator reads it.
             Dim rScaled As Double = Math.Round(selectedColor.R / 255, 2)
             Dim gScaled As Double = Math.Round(selectedColor.G / 255, 2)
             Dim bScaled As Double = Math.Round(selectedColor.B / 255, 2)
-            txtcomfontcolor.Text = $"{rScaled} {gScaled} {bScaled}"
+            txtcomfontcolor.Text = FormattableString.Invariant($"{rScaled} {gScaled} {bScaled}")
         End If
     End Sub
 
@@ -397,7 +402,7 @@ logo=?, logo2=? Where ID=?", SQL.con)
     Private Sub UPDATEToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles UPDATEToolStripMenuItem.Click
         Try
             ' The two updates are not in one transaction. If updatetag fails, the changes to basic
-            ' are already stored. The empty Catch shows no message, and the form stays open.
+            ' are already stored. The Catch shows the error, and the form stays open.
             updatedetail()
             updatetag()
             MsgBox("Updated!")
@@ -405,6 +410,7 @@ logo=?, logo2=? Where ID=?", SQL.con)
             ' that.
             Me.Close()
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
     End Sub
 
@@ -466,7 +472,7 @@ logo=?, logo2=? Where ID=?", SQL.con)
             Dim rScaled As Double = Math.Round(selectedColor.R / 255, 2)
             Dim gScaled As Double = Math.Round(selectedColor.G / 255, 2)
             Dim bScaled As Double = Math.Round(selectedColor.B / 255, 2)
-            txtcomfontcolor_last.Text = $"{rScaled} {gScaled} {bScaled}"
+            txtcomfontcolor_last.Text = FormattableString.Invariant($"{rScaled} {gScaled} {bScaled}")
         End If
     End Sub
     Private Sub btnColor_other_Click(sender As Object, e As EventArgs) Handles btnColor_other.Click
@@ -475,7 +481,7 @@ logo=?, logo2=? Where ID=?", SQL.con)
             Dim rScaled As Double = Math.Round(selectedColor.R / 255, 2)
             Dim gScaled As Double = Math.Round(selectedColor.G / 255, 2)
             Dim bScaled As Double = Math.Round(selectedColor.B / 255, 2)
-            txtcomfontcolor_other.Text = $"{rScaled} {gScaled} {bScaled}"
+            txtcomfontcolor_other.Text = FormattableString.Invariant($"{rScaled} {gScaled} {bScaled}")
         End If
     End Sub
 

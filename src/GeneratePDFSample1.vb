@@ -78,21 +78,21 @@ Public Class GeneratePDFSample1
         Dim comfont_bold As Boolean = If(info.Rows.Count > 0 AndAlso Not IsDBNull(info.Rows(0)("com_font_bold")), CBool(info.Rows(0)("com_font_bold")), False)
         Dim comfont_italic As Boolean = If(info.Rows.Count > 0 AndAlso Not IsDBNull(info.Rows(0)("com_font_italic")), CBool(info.Rows(0)("com_font_italic")), False)
         Dim comfont_color As String = If(info.Rows.Count > 0 AndAlso Not IsDBNull(info.Rows(0)("com_font_color")), info.Rows(0)("com_font_color").ToString(), "0 0 0")
-        Dim comfont_factor As Double = If(info.Rows.Count > 0 AndAlso Not IsDBNull(info.Rows(0)("com_font_factor")), Val(info.Rows(0)("com_font_factor")), 0.28)
+        Dim comfont_factor As Double = If(info.Rows.Count > 0 AndAlso Not IsDBNull(info.Rows(0)("com_font_factor")), Val(info.Rows(0)("com_font_factor")), 28)
 
         Dim commflast As String = If(info.Rows.Count > 0 AndAlso Not IsDBNull(info.Rows(0)("com_font_name_last")), info.Rows(0)("com_font_name_last").ToString(), "Helvetica")
         Dim commfsizelast As Double = If(info.Rows.Count > 0 AndAlso Not IsDBNull(info.Rows(0)("com_font_size_last")), Val(info.Rows(0)("com_font_size_last")), 14)
         Dim commfboldlast As Boolean = If(info.Rows.Count > 0 AndAlso Not IsDBNull(info.Rows(0)("com_font_bold_last")), CBool(info.Rows(0)("com_font_bold_last")), False)
         Dim commfitaliclast As Boolean = If(info.Rows.Count > 0 AndAlso Not IsDBNull(info.Rows(0)("com_font_italic_last")), CBool(info.Rows(0)("com_font_italic_last")), False)
         Dim commfcolorlast As String = If(info.Rows.Count > 0 AndAlso Not IsDBNull(info.Rows(0)("com_font_color_last")), info.Rows(0)("com_font_color_last").ToString(), "0 0 0")
-        Dim commfratiolast As Double = If(info.Rows.Count > 0 AndAlso Not IsDBNull(info.Rows(0)("com_font_factor_last")), Val(info.Rows(0)("com_font_factor_last")), 0.28)
+        Dim commfratiolast As Double = If(info.Rows.Count > 0 AndAlso Not IsDBNull(info.Rows(0)("com_font_factor_last")), Val(info.Rows(0)("com_font_factor_last")), 28)
 
         Dim commfother As String = If(info.Rows.Count > 0 AndAlso Not IsDBNull(info.Rows(0)("com_font_name_other")), info.Rows(0)("com_font_name_other").ToString(), "Helvetica")
         Dim commfsizeother As Double = If(info.Rows.Count > 0 AndAlso Not IsDBNull(info.Rows(0)("com_font_size_other")), Val(info.Rows(0)("com_font_size_other")), 14)
         Dim commfboldother As Boolean = If(info.Rows.Count > 0 AndAlso Not IsDBNull(info.Rows(0)("com_font_bold_other")), CBool(info.Rows(0)("com_font_bold_other")), False)
         Dim commfitalicother As Boolean = If(info.Rows.Count > 0 AndAlso Not IsDBNull(info.Rows(0)("com_font_italic_other")), CBool(info.Rows(0)("com_font_italic_other")), False)
         Dim commfcolorother As String = If(info.Rows.Count > 0 AndAlso Not IsDBNull(info.Rows(0)("com_font_color_other")), info.Rows(0)("com_font_color_other").ToString(), "0 0 0")
-        Dim commfratioother As Double = If(info.Rows.Count > 0 AndAlso Not IsDBNull(info.Rows(0)("com_font_factor_other")), Val(info.Rows(0)("com_font_factor_other")), 0.28)
+        Dim commfratioother As Double = If(info.Rows.Count > 0 AndAlso Not IsDBNull(info.Rows(0)("com_font_factor_other")), Val(info.Rows(0)("com_font_factor_other")), 28)
 
         Dim logo As String = If(info.Rows.Count > 0 AndAlso Not IsDBNull(info.Rows(0)("logo")), info.Rows(0)("logo").ToString(), "")
         Dim logo1 As String = If(info.Rows.Count > 0 AndAlso Not IsDBNull(info.Rows(0)("logo2")), info.Rows(0)("logo2").ToString(), "")
@@ -232,13 +232,12 @@ Public Class GeneratePDFSample1
                                                    Return CInt(centerX - textW / 2)
                                                End Function
 
-                             ' Height reserved for the text block is the company font size for the
-                             ' name, 18 for the second line and 10 for each other line present.
-                             ' The lines actually drawn step down by their own font size.
+                             ' Height reserved for the text block is the sum of the font sizes of
+                             ' the lines present, the steps the lines are drawn down by.
                              Dim headerTextH As Integer = 0
                              If Not String.IsNullOrEmpty(comname) Then headerTextH += CInt(comfont_size)
-                             If Not String.IsNullOrEmpty(comratio) Then headerTextH += 18
-                             If Not String.IsNullOrEmpty(comaddress) Then headerTextH += 10
+                             If Not String.IsNullOrEmpty(comratio) Then headerTextH += CInt(commfsizelast)
+                             If Not String.IsNullOrEmpty(comaddress) Then headerTextH += CInt(commfsizeother)
 
                              Dim contactLine As String = ""
                              If Not String.IsNullOrEmpty(commobile) AndAlso Not String.IsNullOrEmpty(commobile_alt) Then
@@ -257,14 +256,14 @@ Public Class GeneratePDFSample1
                                  If infoLine <> "" Then infoLine &= "    "
                                  infoLine = infoLine & "Email Id: " & comemail.Trim()
                              End If
-                             If Not String.IsNullOrEmpty(infoLine) Then headerTextH += 10
+                             If Not String.IsNullOrEmpty(infoLine) Then headerTextH += CInt(commfsizeother)
 
                              Dim tagParts As New List(Of String)
                              If Not String.IsNullOrEmpty(com_tag) Then tagParts.Add(com_tag.Trim())
                              If Not String.IsNullOrEmpty(com_regd) Then tagParts.Add(com_regd.Trim())
                              If Not String.IsNullOrEmpty(com_auth) Then tagParts.Add(com_auth.Trim())
                              Dim tagLine As String = String.Join(" // ", tagParts.ToArray())
-                             If Not String.IsNullOrEmpty(tagLine) Then headerTextH += 10
+                             If Not String.IsNullOrEmpty(tagLine) Then headerTextH += CInt(commfsizeother)
 
                              ' The block is as tall as the tallest of the text and the two logos.
                              ' Each part is centred vertically by lowering its top by half the
@@ -304,7 +303,7 @@ Public Class GeneratePDFSample1
                                  ' Every header line uses /F0, the font built from the
                                  ' company-name settings. The _last and _other settings change
                                  ' only size, colour and width factor.
-                                 sb.AppendLine("/F0 " & comfont_size & " Tf")
+                                 sb.AppendLine("/F0 " & comfont_size.ToString(System.Globalization.CultureInfo.InvariantCulture) & " Tf")
                                  sb.AppendLine("1 0 0 1 " & nameX & " " & (textY - CInt(comfont_size)) & " Tm (" & PdfEscape(comname) & ") Tj")
                                  sb.AppendLine("ET")
                                  textY = textY - CInt(comfont_size)
@@ -314,7 +313,7 @@ Public Class GeneratePDFSample1
                                  Dim lastX As Integer = centerLast(comratio, commfsizelast)
                                  sb.AppendLine("BT")
                                  sb.AppendLine(commfcolorlast & " rg")
-                                 sb.AppendLine("/F0 " & commfsizelast & " Tf")
+                                 sb.AppendLine("/F0 " & commfsizelast.ToString(System.Globalization.CultureInfo.InvariantCulture) & " Tf")
                                  sb.AppendLine("1 0 0 1 " & lastX & " " & (textY - CInt(commfsizelast)) & " Tm (" & PdfEscape(comratio) & ") Tj")
                                  sb.AppendLine("ET")
                                  textY = textY - CInt(commfsizelast)
@@ -324,7 +323,7 @@ Public Class GeneratePDFSample1
                                  Dim addrX As Integer = centerOther(comaddress, commfsizeother)
                                  sb.AppendLine("BT")
                                  sb.AppendLine(commfcolorother & " rg")
-                                 sb.AppendLine("/F0 " & commfsizeother & " Tf")
+                                 sb.AppendLine("/F0 " & commfsizeother.ToString(System.Globalization.CultureInfo.InvariantCulture) & " Tf")
                                  sb.AppendLine("1 0 0 1 " & addrX & " " & (textY - CInt(commfsizeother)) & " Tm (" & PdfEscape(comaddress) & ") Tj")
                                  sb.AppendLine("ET")
                                  textY = textY - CInt(commfsizeother)
@@ -334,7 +333,7 @@ Public Class GeneratePDFSample1
                                  Dim infoX As Integer = centerOther(infoLine, commfsizeother)
                                  sb.AppendLine("BT")
                                  sb.AppendLine(commfcolorother & " rg")
-                                 sb.AppendLine("/F0 " & commfsizeother & " Tf")
+                                 sb.AppendLine("/F0 " & commfsizeother.ToString(System.Globalization.CultureInfo.InvariantCulture) & " Tf")
                                  sb.AppendLine("1 0 0 1 " & infoX & " " & (textY - CInt(commfsizeother)) & " Tm (" & PdfEscape(infoLine) & ") Tj")
                                  sb.AppendLine("ET")
                                  textY = textY - CInt(commfsizeother)
@@ -344,7 +343,7 @@ Public Class GeneratePDFSample1
                                  Dim tagX As Integer = centerOther(tagLine, commfsizeother)
                                  sb.AppendLine("BT")
                                  sb.AppendLine(commfcolorother & " rg")
-                                 sb.AppendLine("/F0 " & commfsizeother & " Tf")
+                                 sb.AppendLine("/F0 " & commfsizeother.ToString(System.Globalization.CultureInfo.InvariantCulture) & " Tf")
                                  sb.AppendLine("1 0 0 1 " & tagX & " " & (textY - CInt(commfsizeother)) & " Tm (" & PdfEscape(tagLine) & ") Tj")
                                  sb.AppendLine("ET")
                                  textY = textY - CInt(commfsizeother)
@@ -605,7 +604,7 @@ Public Class GeneratePDFSample1
                 content.AppendLine("1 0 0 1 " & hosNRX & " " & (curY - 9) & " Tm (Normal Value) Tj")
                 content.AppendLine("ET")
 
-                content.AppendLine("0 0 0 rg")         ' black lines
+                content.AppendLine("0 0 0 rg 0 0 0 RG")         ' black lines
                 content.AppendLine(hosX & " " & (curY - 12) & " " & hosNr & " 14 re S")
                 content.AppendLine(hosCaseValX & " " & (curY - 12) & " " & hosCaseVal & " 14 re S")
                 content.AppendLine(hosFlagX & " " & (curY - 12) & " " & hosFlag & " 14 re S")
@@ -673,7 +672,7 @@ Public Class GeneratePDFSample1
             End If
 
             ' Any row that leaves curY under 80 closes the page. The next page repeats the current
-            ' category header.
+            ' category header when more of its rows follow.
             If curY < neededAfterCategoryHeader Then
                 content.AppendLine(newPageMarker)
 
@@ -729,44 +728,48 @@ Public Class GeneratePDFSample1
                 content.AppendLine(leftMargin & " " & (curY - 4) & " m " & (rightLimit - rightMargin) & " " & (curY - 4) & " l S")
                 curY = curY - 18
 
-                Dim headerCatY1 As Integer = curY
+                ' The category's heading and table header go on only when its rows do.
+                If Not nextB Then
+                    Dim headerCatY1 As Integer = curY
 
-                content.AppendLine("0.9 0.9 0.9 rg")
-                content.AppendLine(leftMargin & " " & (headerCatY1 - 12) & " " & usableWidth & " 14 re f")
-                content.AppendLine("0 0 0 rg")
-                ' Uses the category of the row just drawn, since the following rows may continue
-                ' it.
-                Dim tx1 As Integer = pageCenterX - System.Math.Min(currentInvestigations.Length * 3, usableWidth \ 2)
-                content.AppendLine("BT")
-                content.AppendLine("/F1 12 Tf")
-                content.AppendLine("1 0 0 1 " & tx1 & " " & (headerCatY1 - 10) & " Tm (" & PdfEscape(currentInvestigations) & ") Tj")
-                content.AppendLine("ET")
-                curY = curY - 18
+                    content.AppendLine("0.9 0.9 0.9 rg")
+                    content.AppendLine(leftMargin & " " & (headerCatY1 - 12) & " " & usableWidth & " 14 re f")
+                    content.AppendLine("0 0 0 rg")
+                    ' Uses the category of the row just drawn, since the following rows may continue
+                    ' it.
+                    Dim tx1 As Integer = pageCenterX - System.Math.Min(currentInvestigations.Length * 3, usableWidth \ 2)
+                    content.AppendLine("BT")
+                    content.AppendLine("/F1 12 Tf")
+                    content.AppendLine("1 0 0 1 " & tx1 & " " & (headerCatY1 - 10) & " Tm (" & PdfEscape(currentInvestigations) & ") Tj")
+                    content.AppendLine("ET")
+                    curY = curY - 18
 
-                content.AppendLine("0.85 0.95 1 rg")
-                content.AppendLine(hosCaseValX & " " & (curY - 12) & " " & hosCaseVal & " 14 re f")
-                content.AppendLine(hosFlagX & " " & (curY - 12) & " " & hosFlag & " 14 re f")
-                content.AppendLine(hosNRX & " " & (curY - 12) & " " & hosNrW & " 14 re f")
+                    content.AppendLine("0.85 0.95 1 rg")
+                    content.AppendLine(hosX & " " & (curY - 12) & " " & hosNr & " 14 re f")
+                    content.AppendLine(hosCaseValX & " " & (curY - 12) & " " & hosCaseVal & " 14 re f")
+                    content.AppendLine(hosFlagX & " " & (curY - 12) & " " & hosFlag & " 14 re f")
+                    content.AppendLine(hosNRX & " " & (curY - 12) & " " & hosNrW & " 14 re f")
 
-                content.AppendLine("0 0 0 rg")
-                content.AppendLine("BT")
-                content.AppendLine("/F1 11 Tf")
-                content.AppendLine("0 0 0.7 rg")
-                Dim investigationt1 As String = "Investigation"
-                Dim resultx1 As Integer = hosCaseValX + (hosCaseVal \ 2) - System.Math.Min("Result".Length * 3, hosCaseVal \ 2)
-                Dim flagx1 As Integer = hosFlagX + (hosFlag \ 2) - System.Math.Min("Flag".Length * 3, hosFlag \ 2)
-                content.AppendLine("1 0 0 1 " & hosX & " " & (curY - 9) & " Tm (" & investigationt1 & ") Tj")
-                content.AppendLine("1 0 0 1 " & resultx1 & " " & (curY - 9) & " Tm (Result) Tj")
-                content.AppendLine("1 0 0 1 " & flagx1 & " " & (curY - 9) & " Tm (Flag) Tj")
-                content.AppendLine("1 0 0 1 " & hosNRX & " " & (curY - 9) & " Tm (Normal Value) Tj")
-                content.AppendLine("ET")
+                    content.AppendLine("0 0 0 rg")
+                    content.AppendLine("BT")
+                    content.AppendLine("/F1 11 Tf")
+                    content.AppendLine("0 0 0.7 rg")
+                    Dim investigationt1 As String = "Investigation"
+                    Dim resultx1 As Integer = hosCaseValX + (hosCaseVal \ 2) - System.Math.Min("Result".Length * 3, hosCaseVal \ 2)
+                    Dim flagx1 As Integer = hosFlagX + (hosFlag \ 2) - System.Math.Min("Flag".Length * 3, hosFlag \ 2)
+                    content.AppendLine("1 0 0 1 " & hosX & " " & (curY - 9) & " Tm (" & investigationt1 & ") Tj")
+                    content.AppendLine("1 0 0 1 " & resultx1 & " " & (curY - 9) & " Tm (Result) Tj")
+                    content.AppendLine("1 0 0 1 " & flagx1 & " " & (curY - 9) & " Tm (Flag) Tj")
+                    content.AppendLine("1 0 0 1 " & hosNRX & " " & (curY - 9) & " Tm (Normal Value) Tj")
+                    content.AppendLine("ET")
 
-                content.AppendLine("0 0 0 rg")        '  black line bottom
-                content.AppendLine(hosX & " " & (curY - 12) & " " & hosNr & " 14 re S")
-                content.AppendLine(hosCaseValX & " " & (curY - 12) & " " & hosCaseVal & " 14 re S")
-                content.AppendLine(hosFlagX & " " & (curY - 12) & " " & hosFlag & " 14 re S")
-                content.AppendLine(hosNRX & " " & (curY - 12) & " " & hosNrW & " 14 re S")
-                curY = curY - 22
+                    content.AppendLine("0 0 0 rg 0 0 0 RG")        '  black line bottom
+                    content.AppendLine(hosX & " " & (curY - 12) & " " & hosNr & " 14 re S")
+                    content.AppendLine(hosCaseValX & " " & (curY - 12) & " " & hosCaseVal & " 14 re S")
+                    content.AppendLine(hosFlagX & " " & (curY - 12) & " " & hosFlag & " 14 re S")
+                    content.AppendLine(hosNRX & " " & (curY - 12) & " " & hosNrW & " 14 re S")
+                    curY = curY - 22
+                End If
             End If
 
         Next

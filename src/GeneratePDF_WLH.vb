@@ -453,7 +453,7 @@ Public Class GeneratePDF_WLH
                 TopFrame = TopFrame - 10
             End If
 
-            ' overflow check: if near bottom, ensure new page and reprint table header for the current category
+            ' overflow check: if near bottom, ensure new page and reprint table header for the current category if it goes on
             If TopFrame < bottomLimit Then
                 sb.AppendLine(pageBreakMarker)
                 TopFrame = pageBottom - headerHeight
@@ -525,46 +525,50 @@ Public Class GeneratePDF_WLH
                 sb.AppendLine((pageLeft) & " " & (TopFrame - 4) & " m " & (pageRight - pageRightMargin) & " " & (TopFrame - 4) & " l S")
                 TopFrame = TopFrame - 18
 
-                ' Category heading bar for the continued category
-                Dim TempFrame As Integer = TopFrame
-                sb.AppendLine("0.9 0.9 0.9 rg")
-                sb.AppendLine(pageLeft & " " & (TempFrame - 12) & " " & usableWidth & " 14 re f")
-                sb.AppendLine("0 0 0 rg") ' reset text color
+                ' The category's heading and table header go on only when its rows do.
+                If i < dv.Count - 1 AndAlso String.Equals(Convert.ToString(dv(i + 1)("cat_name")), cat, StringComparison.OrdinalIgnoreCase) Then
+                    ' Category heading bar for the continued category
+                    Dim TempFrame As Integer = TopFrame
+                    sb.AppendLine("0.9 0.9 0.9 rg")
+                    sb.AppendLine(pageLeft & " " & (TempFrame - 12) & " " & usableWidth & " 14 re f")
+                    sb.AppendLine("0 0 0 rg") ' reset text color
 
-                ' category heading text, bold roughly by using larger font
-                Dim tempcatTextX As Integer = pageCenter - Math.Min(currentCat.Length * 3, usableWidth \ 2)
-                sb.AppendLine("BT")
-                sb.AppendLine("/F1 12 Tf")
-                sb.AppendLine("1 0 0 1 " & (tempcatTextX) & " " & (TempFrame - 10) & " Tm (" & PdfEscape(currentCat) & ") Tj")
-                sb.AppendLine("ET")
-                ' move down and draw table header row for the continued category
-                TopFrame = TopFrame - 18
+                    ' category heading text, bold roughly by using larger font
+                    Dim tempcatTextX As Integer = pageCenter - Math.Min(currentCat.Length * 3, usableWidth \ 2)
+                    sb.AppendLine("BT")
+                    sb.AppendLine("/F1 12 Tf")
+                    sb.AppendLine("1 0 0 1 " & (tempcatTextX) & " " & (TempFrame - 10) & " Tm (" & PdfEscape(currentCat) & ") Tj")
+                    sb.AppendLine("ET")
+                    ' move down and draw table header row for the continued category
+                    TopFrame = TopFrame - 18
 
-                ' Header row
-                sb.AppendLine("0.85 0.95 1 rg")
-                sb.AppendLine(col2X & " " & (TopFrame - 12) & " " & COL_WIDTH_res & " 14 re f")
-                sb.AppendLine(col3X & " " & (TopFrame - 12) & " " & COL_WIDTH_fl & " 14 re f")
-                sb.AppendLine(col4X & " " & (TopFrame - 12) & " " & COL_WIDTH_val & " 14 re f")
-                sb.AppendLine("0 0 0 rg")
+                    ' Header row
+                    sb.AppendLine("0.85 0.95 1 rg")
+                    sb.AppendLine(col1X & " " & (TopFrame - 12) & " " & COL_WIDTH_ist & " 14 re f")
+                    sb.AppendLine(col2X & " " & (TopFrame - 12) & " " & COL_WIDTH_res & " 14 re f")
+                    sb.AppendLine(col3X & " " & (TopFrame - 12) & " " & COL_WIDTH_fl & " 14 re f")
+                    sb.AppendLine(col4X & " " & (TopFrame - 12) & " " & COL_WIDTH_val & " 14 re f")
+                    sb.AppendLine("0 0 0 rg")
 
-                sb.AppendLine("BT")
-                sb.AppendLine("/F1 11 Tf")
-                sb.AppendLine("0 0 0.7 rg") ' hex 0000B3 = rgb(0,0,0.7)
-                Dim centerX12 As Integer = col2X + (COL_WIDTH_res \ 2) - Math.Min("Result".Length * 3, COL_WIDTH_res \ 2)
-                Dim centerY21 As Integer = col3X + (COL_WIDTH_fl \ 2) - Math.Min("Flag".Length * 3, COL_WIDTH_fl \ 2)
-                sb.AppendLine("1 0 0 1 " & (col1X) & " " & (TopFrame - 9) & " Tm (Investigation) Tj")
-                sb.AppendLine("1 0 0 1 " & (centerX12) & " " & (TopFrame - 9) & " Tm (Result) Tj")
-                sb.AppendLine("1 0 0 1 " & (centerY21) & " " & (TopFrame - 9) & " Tm (Flag) Tj")
-                sb.AppendLine("1 0 0 1 " & (col4X) & " " & (TopFrame - 9) & " Tm (Normal Value) Tj")
-                sb.AppendLine("ET")
-                ' draw rectangle for styling ( simple border)
-                sb.AppendLine("0 0 0 rg")
-                sb.AppendLine(col1X & " " & (TopFrame - 12) & " " & COL_WIDTH_ist & " 14 re S")
-                sb.AppendLine(col2X & " " & (TopFrame - 12) & " " & COL_WIDTH_res & " 14 re S")
-                sb.AppendLine(col3X & " " & (TopFrame - 12) & " " & COL_WIDTH_fl & " 14 re S")
-                sb.AppendLine(col4X & " " & (TopFrame - 12) & " " & COL_WIDTH_val & " 14 re S")
+                    sb.AppendLine("BT")
+                    sb.AppendLine("/F1 11 Tf")
+                    sb.AppendLine("0 0 0.7 rg") ' hex 0000B3 = rgb(0,0,0.7)
+                    Dim centerX12 As Integer = col2X + (COL_WIDTH_res \ 2) - Math.Min("Result".Length * 3, COL_WIDTH_res \ 2)
+                    Dim centerY21 As Integer = col3X + (COL_WIDTH_fl \ 2) - Math.Min("Flag".Length * 3, COL_WIDTH_fl \ 2)
+                    sb.AppendLine("1 0 0 1 " & (col1X) & " " & (TopFrame - 9) & " Tm (Investigation) Tj")
+                    sb.AppendLine("1 0 0 1 " & (centerX12) & " " & (TopFrame - 9) & " Tm (Result) Tj")
+                    sb.AppendLine("1 0 0 1 " & (centerY21) & " " & (TopFrame - 9) & " Tm (Flag) Tj")
+                    sb.AppendLine("1 0 0 1 " & (col4X) & " " & (TopFrame - 9) & " Tm (Normal Value) Tj")
+                    sb.AppendLine("ET")
+                    ' draw rectangle for styling ( simple border)
+                    sb.AppendLine("0 0 0 rg")
+                    sb.AppendLine(col1X & " " & (TopFrame - 12) & " " & COL_WIDTH_ist & " 14 re S")
+                    sb.AppendLine(col2X & " " & (TopFrame - 12) & " " & COL_WIDTH_res & " 14 re S")
+                    sb.AppendLine(col3X & " " & (TopFrame - 12) & " " & COL_WIDTH_fl & " 14 re S")
+                    sb.AppendLine(col4X & " " & (TopFrame - 12) & " " & COL_WIDTH_val & " 14 re S")
 
-                TopFrame = TopFrame - 22
+                    TopFrame = TopFrame - 22
+                End If
             End If
         Next
 

@@ -31,8 +31,7 @@ Public Class bill_generate
         Dim regText As String
         regText = searchform.TextBox1.Text
         regText = regText.Substring(0)
-        Integer.TryParse(regText, regNumber)
-        regNumber = CInt(searchform.TextBox1.Text)
+        If Not Integer.TryParse(regText, regNumber) Then Return
         regText = regNumber.ToString("") & ""
         TextBox1.Text = regText
     End Sub
@@ -84,7 +83,7 @@ Public Class bill_generate
             MsgBox(ex.Message)
         Finally
             SQL.con.Close()
-            da.Dispose()
+            If da IsNot Nothing Then da.Dispose()
 
         End Try
     End Sub
@@ -113,7 +112,8 @@ Public Class bill_generate
                 SQL.con.Close()
             End Using
         Catch ex As Exception
-
+            SQL.con.Close()
+            MsgBox(ex.Message)
         End Try
     End Sub
 
@@ -138,9 +138,10 @@ Public Class bill_generate
 
         Catch ex As Exception
             MsgBox(ex.Message)
+            maxrow = 0
         Finally
             SQL.con.Close()
-            da.Dispose()
+            If da IsNot Nothing Then da.Dispose()
         End Try
         Return maxrow
 
@@ -186,6 +187,7 @@ Public Class bill_generate
         Catch ex As Exception
             ' Handle any database errors
             MessageBox.Show(ex.Message)
+            Exit Sub
         Finally
             SQL.con.Close()
         End Try
@@ -250,8 +252,11 @@ Public Class bill_generate
             cmd.Parameters.AddWithValue("id", DataGridView1.Rows(i).Cells(0).Value)
 
             SQL.con.Open()
-            cmd.ExecuteNonQuery()
-            SQL.con.Close()
+            Try
+                cmd.ExecuteNonQuery()
+            Finally
+                SQL.con.Close()
+            End Try
         Next
         MessageBox.Show("Report Updated")
     End Sub
@@ -284,8 +289,11 @@ Public Class bill_generate
             index = CInt(DataGridView1.Rows(e.RowIndex).Cells(0).Value)
             SQL.con.Open()
             cmd = New OleDbCommand("delete from bill Where id=" & index & "", SQL.con)
-            cmd.ExecuteNonQuery()
-            SQL.con.Close()
+            Try
+                cmd.ExecuteNonQuery()
+            Finally
+                SQL.con.Close()
+            End Try
             MessageBox.Show("Succesfully Deleted")
         End If
         ' Runs whether or not the delete was confirmed.

@@ -20,14 +20,18 @@ Public Class databasecopy
                 MsgBox("Database File Created Successfully")
 
             Else
-                File.Delete(database)
-                ' Removes the folder only if it is empty; otherwise it throws into the empty
-                ' Catch.
-                Directory.Delete(directory1)
+                Try
+                    File.Delete(database)
+                    ' Removes the folder only if it is empty; otherwise it throws into the empty
+                    ' Catch.
+                    Directory.Delete(directory1)
+                Catch
+                End Try
 
             End If
 
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
     End Sub
 End Class

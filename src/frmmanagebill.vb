@@ -41,8 +41,11 @@ Public Class frmmanagebill
             cmd.Parameters.AddWithValue("D0", DataGridView1.Rows(C).Cells(0).Value)
             ' One UPDATE per row, with the connection opened and closed around each.
             SQL.con.Open()
-            cmd.ExecuteNonQuery()
-            SQL.con.Close()
+            Try
+                cmd.ExecuteNonQuery()
+            Finally
+                SQL.con.Close()
+            End Try
         Next
         MessageBox.Show("Record Updated")
     End Sub
@@ -56,8 +59,11 @@ Public Class frmmanagebill
             Dim x As Integer = DataGridView1.Rows(e.RowIndex).Cells(0).Value
             SQL.con.Open()
             cmd = New OleDb.OleDbCommand("delete from billtest Where ID=" & x & "", SQL.con)
-            cmd.ExecuteNonQuery()
-            SQL.con.Close()
+            Try
+                cmd.ExecuteNonQuery()
+            Finally
+                SQL.con.Close()
+            End Try
             MessageBox.Show("Succesfully Deleted")
 
         End If

@@ -103,8 +103,11 @@ Public Class testgroup
             cmd.Parameters.AddWithValue("high", DataGridView1.Rows(r).Cells(5).Value)
             cmd.Parameters.AddWithValue("cd_id", DataGridView1.Rows(r).Cells(0).Value)
             SQL.con.Open()
-            cmd.ExecuteNonQuery()
-            SQL.con.Close()
+            Try
+                cmd.ExecuteNonQuery()
+            Finally
+                SQL.con.Close()
+            End Try
         Next
         MessageBox.Show("Record Updated")
     End Sub
@@ -124,8 +127,11 @@ Public Class testgroup
             cmd.Parameters.AddWithValue("price", DataGridView2.Rows(r).Cells(3).Value)
             cmd.Parameters.AddWithValue("ID", DataGridView2.Rows(r).Cells(0).Value)
             SQL.con.Open()
-            cmd.ExecuteNonQuery()
-            SQL.con.Close()
+            Try
+                cmd.ExecuteNonQuery()
+            Finally
+                SQL.con.Close()
+            End Try
         Next
         MessageBox.Show("Record Updated")
     End Sub
@@ -187,7 +193,7 @@ Public Class testgroup
             End If
         Catch ex As Exception
             SQL.con.Close()
-            MsgBox("Duplicate Record Found")
+            MsgBox(ex.Message)
         End Try
     End Sub
 
@@ -207,8 +213,11 @@ Public Class testgroup
             SQL.con.Open()
             cmd = New OleDbCommand("delete from billdata Where id=@id", SQL.con)
             cmd.Parameters.AddWithValue("id", ID)
-            cmd.ExecuteNonQuery()
-            SQL.con.Close()
+            Try
+                cmd.ExecuteNonQuery()
+            Finally
+                SQL.con.Close()
+            End Try
             MessageBox.Show("Succesfully Deleted")
         End If
         ' Both grids are reloaded even when the delete is declined.
@@ -222,8 +231,11 @@ Public Class testgroup
             SQL.con.Open()
             cmd = New OleDbCommand("delete from category_details Where cd_id=@cd_id", SQL.con)
             cmd.Parameters.AddWithValue("cd_id", ID)
-            cmd.ExecuteNonQuery()
-            SQL.con.Close()
+            Try
+                cmd.ExecuteNonQuery()
+            Finally
+                SQL.con.Close()
+            End Try
             MessageBox.Show("Succesfully Deleted")
 
         End If
@@ -259,7 +271,7 @@ Public Class testgroup
             End If
         Catch ex As Exception
             SQL.con.Close()
-            MsgBox("Duplicate Record Found")
+            MsgBox(ex.Message)
         End Try
     End Sub
 

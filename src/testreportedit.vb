@@ -146,8 +146,7 @@ Public Class testreportedit
             Return
         End If
         str = str.Substring(0)
-        Integer.TryParse(str, regNumber)
-        regNumber = searchform.TextBox1.Text
+        If Not Integer.TryParse(str, regNumber) Then Return
         str = regNumber.ToString("") & "" 'Convert to String
         TextBox1.Text = str
     End Sub
@@ -172,7 +171,8 @@ Public Class testreportedit
                 SQL.con.Close()
             End Using
         Catch ex As Exception
-
+            SQL.con.Close()
+            MsgBox(ex.Message)
         End Try
     End Sub
 

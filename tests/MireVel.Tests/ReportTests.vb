@@ -1,5 +1,6 @@
 Imports System.Reflection
 Imports System.Text
+Imports System.Text.RegularExpressions
 
 ''' <summary>
 ''' The report PDFs from report_form's three buttons, and the bill and its invoice in bill_generate,
@@ -75,6 +76,63 @@ Public Class ReportTests
         Dim ex = Assert.Throws(Of Exception)(Sub() MireVel.GeneratePDF.Run(New MireVel.Class1, "1", out, False))
         Assert.Equal("Report config not found", ex.Message)
         Assert.False(File.Exists(out))
+    End Sub
+
+    <Fact>
+    Public Sub LetterheadRuleRunsBelowItsLastLine()
+        Query("insert into basic (com_name, com_last, address, contact, email) values ('Citylab', 'Diagnostics', '1 Main Road', '555 0101', 'lab@example.com'); update Basic1 set tag = 'NABL accredited'")
+        Dim out = Path.Combine(ws.Folder, "report.pdf")
+        MireVel.GeneratePDFSample1.Run(New MireVel.Class1, "1", out, False)
+        Dim text = File.ReadAllText(out, Encoding.GetEncoding(28591))
+        Dim head = text.Substring(0, text.IndexOf("0.7 0.7 0.7 RG"))
+        Dim lowestLine = Regex.Matches(head, " (\d+) Tm \(").Cast(Of Match).Min(Function(m) CInt(m.Groups(1).Value))
+        Dim ruleY = CInt(Regex.Match(text.Substring(head.Length), "\d+ (\d+) m ").Groups(1).Value)
+        Assert.InRange(ruleY, 0, lowestLine - 1)
+    End Sub
+
+    ''' <summary>
+    ''' Rows are added one by one until the reports run onto a second page; under every table
+    ''' header, with or without letterhead, the next text is a row.
+    ''' </summary>
+    <Fact>
+    Public Sub ReportsPutRowsUnderEveryTableHeader()
+        Dim out = Path.Combine(ws.Folder, "report.pdf")
+        Dim pages As New List(Of Integer) From {1, 1}
+        For n = 1 To 60
+            Query("insert into report_detail(reg_no, cat_name, test, reading) values (1, 'Haematology', 'Test " & n & "', '5')")
+            For g = 0 To 1
+                If g = 0 Then MireVel.GeneratePDFSample1.Run(New MireVel.Class1, "1", out, False) Else MireVel.GeneratePDF_WLH.Run(New MireVel.Class1, "1", out, False)
+                Dim text = File.ReadAllText(out, Encoding.GetEncoding(28591))
+                Dim shown = Regex.Matches(text, "\((.*?)\) Tj").Cast(Of Match).Select(Function(m) m.Groups(1).Value).ToList()
+                For i = 0 To shown.Count - 1
+                    If shown(i) = "Normal Value" Then Assert.StartsWith("Test ", shown(i + 1))
+                Next
+                pages(g) = Math.Max(pages(g), Regex.Matches(text, "/Type /Page ").Count)
+            Next
+        Next
+        Assert.Equal({2, 2}, pages)
+    End Sub
+
+    ''' <summary>A price the database refuses keeps the entry, and a lookup with no test chosen changes nothing.</summary>
+    <Fact>
+    Public Sub BillKeepsARefusedEntryAndALookupOfNoTest()
+        Query("insert into billtest(test, category, price) values ('Haemoglobin', 'Haematology', 200), ('Glucose', 'Biochemistry', 150)")
+        MessageBoxes.Closing(Sub() Register("Asha Rao"))
+        F.main.SearchToolStripMenuItem.PerformClick()
+        ClickRow(F.searchform.DataGridView1, 0)
+        Dim b = F.bill_generate
+        b.Show()
+        b.ComboBox1.SelectedIndex = 0
+        b.Button1.PerformClick()
+        b.TextBox4.Text = "two hundred"
+        Dim refused = MessageBoxes.Closing(Sub() b.Button2.PerformClick())
+        Assert.NotEqual("Record Saved", Assert.Single(refused))
+        Assert.Equal({"Haemoglobin", "two hundred"}, {b.TextBox2.Text, b.TextBox4.Text})
+
+        b.ComboBox1.SelectedIndex = -1
+        Assert.Single(MessageBoxes.Closing(Sub() b.Button1.PerformClick()))
+        Assert.Equal("Haemoglobin", b.TextBox2.Text)
+        Assert.Equal("0", Query("select count(*) from bill"))
     End Sub
 
     <Fact>
