@@ -82,8 +82,7 @@ Public Class ReportTests
     Public Sub LetterheadRuleRunsBelowItsLastLine()
         Query("insert into basic (com_name, com_last, address, contact, email) values ('Citylab', 'Diagnostics', '1 Main Road', '555 0101', 'lab@example.com'); update Basic1 set tag = 'NABL accredited'")
         Dim out = Path.Combine(ws.Folder, "report.pdf")
-        MireVel.GeneratePDFSample1.Run(New MireVel.Class1, "1", out, False)
-        Dim text = File.ReadAllText(out, Encoding.GetEncoding(28591))
+        Dim text = Pdf(out, Sub() MireVel.GeneratePDFSample1.Run(New MireVel.Class1, "1", out, False))
         Dim head = text.Substring(0, text.IndexOf("0.7 0.7 0.7 RG"))
         Dim lowestLine = Regex.Matches(head, " (\d+) Tm \(").Cast(Of Match).Min(Function(m) CInt(m.Groups(1).Value))
         Dim ruleY = CInt(Regex.Match(text.Substring(head.Length), "\d+ (\d+) m ").Groups(1).Value)
@@ -101,8 +100,7 @@ Public Class ReportTests
         For n = 1 To 60
             Query("insert into report_detail(reg_no, cat_name, test, reading) values (1, 'Haematology', 'Test " & n & "', '5')")
             For g = 0 To 1
-                If g = 0 Then MireVel.GeneratePDFSample1.Run(New MireVel.Class1, "1", out, False) Else MireVel.GeneratePDF_WLH.Run(New MireVel.Class1, "1", out, False)
-                Dim text = File.ReadAllText(out, Encoding.GetEncoding(28591))
+                Dim text = Pdf(out, Sub() If g = 0 Then MireVel.GeneratePDFSample1.Run(New MireVel.Class1, "1", out, False) Else MireVel.GeneratePDF_WLH.Run(New MireVel.Class1, "1", out, False))
                 Dim shown = Regex.Matches(text, "\((.*?)\) Tj").Cast(Of Match).Select(Function(m) m.Groups(1).Value).ToList()
                 For i = 0 To shown.Count - 1
                     If shown(i) = "Normal Value" Then Assert.StartsWith("Test ", shown(i + 1))
