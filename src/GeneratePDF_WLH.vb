@@ -97,7 +97,7 @@ Public Class GeneratePDF_WLH
         ' conversion: 1 cm = 28.3465 points
         Dim headerHeight As Integer = CInt(headerMm * 28.3465)
         ' Zero, negative, empty or unparseable settings all fall back to 36 points.
-        If headerHeight <= 0 Then headerHeight = CInt(36.0) ' fallback
+        If headerHeight <= 0 Then headerHeight = 36 ' fallback
         Dim TopFrame As Integer = pageBottom - headerHeight ' top boundary for content area
 
         ' Pages are found by splitting the content on this string, so it must not occur in any
@@ -216,16 +216,16 @@ Public Class GeneratePDF_WLH
         TopFrame = TopFrame - 20
 
         ' Subheading Report Category 
-        Dim reportCenter As String = "** Test Investigation Report **"
+        Dim titleText As String = "** Test Investigation Report **"
         ' Centring assumes about 6 points per character, so half the text width is Length * 3;
         ' capping at half the usable width keeps x from going left of pageLeft. Here 31 characters
         ' give 297 - 93 = 204.
-        Dim reportcentre As Integer = pageCenter - Math.Min(reportCenter.Length * 3, usableWidth \ 2)
+        Dim titleX As Integer = pageCenter - Math.Min(titleText.Length * 3, usableWidth \ 2)
         sb.AppendLine("BT")
         sb.AppendLine("/F1 12 Tf")
         ' The 0.2 in the third matrix entry shears the text horizontally, giving a slanted
         ' heading.
-        sb.AppendLine("1 0 0.2 1 " & (reportcentre) & " " & (TopFrame - 12) & " Tm (" & PdfEscape(reportCenter) & ") Tj")
+        sb.AppendLine("1 0 0.2 1 " & (titleX) & " " & (TopFrame - 12) & " Tm (" & PdfEscape(titleText) & ") Tj")
         sb.AppendLine("ET")
 
         ' move down
@@ -333,11 +333,11 @@ Public Class GeneratePDF_WLH
                     TopFrame = TopFrame - 20
 
                     ' Subheading Report Category 
-                    reportCenter = "** Test Investigation Report **"
-                    reportcentre = pageCenter - Math.Min(reportCenter.Length * 3, usableWidth \ 2)
+                    titleText = "** Test Investigation Report **"
+                    titleX = pageCenter - Math.Min(titleText.Length * 3, usableWidth \ 2)
                     sb.AppendLine("BT")
                     sb.AppendLine("/F1 12 Tf")
-                    sb.AppendLine("1 0 0.2 1 " & (reportcentre) & " " & (TopFrame - 12) & " Tm (" & PdfEscape(reportCenter) & ") Tj")
+                    sb.AppendLine("1 0 0.2 1 " & (titleX) & " " & (TopFrame - 12) & " Tm (" & PdfEscape(titleText) & ") Tj")
                     sb.AppendLine("ET")
 
                     ' move down
@@ -388,11 +388,11 @@ Public Class GeneratePDF_WLH
                 sb.AppendLine("0 0 0.7 rg") ' hex 0000B3 = rgb(0,0,0.7)
                 ' Result and Flag titles are centred in their columns with the same
                 ' 3-points-per-character estimate.
-                Dim centerX As Integer = col2X + (COL_WIDTH_res \ 2) - Math.Min("Result".Length * 3, COL_WIDTH_res \ 2)
-                Dim centerY As Integer = col3X + (COL_WIDTH_fl \ 2) - Math.Min("Flag".Length * 3, COL_WIDTH_fl \ 2)
+                Dim resultX As Integer = col2X + (COL_WIDTH_res \ 2) - Math.Min("Result".Length * 3, COL_WIDTH_res \ 2)
+                Dim flagX As Integer = col3X + (COL_WIDTH_fl \ 2) - Math.Min("Flag".Length * 3, COL_WIDTH_fl \ 2)
                 sb.AppendLine("1 0 0 1 " & (col1X) & " " & (TopFrame - 9) & " Tm (Investigation) Tj")
-                sb.AppendLine("1 0 0 1 " & (centerX) & " " & (TopFrame - 9) & " Tm (Result) Tj")
-                sb.AppendLine("1 0 0 1 " & (centerY) & " " & (TopFrame - 9) & " Tm (Flag) Tj")
+                sb.AppendLine("1 0 0 1 " & (resultX) & " " & (TopFrame - 9) & " Tm (Result) Tj")
+                sb.AppendLine("1 0 0 1 " & (flagX) & " " & (TopFrame - 9) & " Tm (Flag) Tj")
                 sb.AppendLine("1 0 0 1 " & (col4X) & " " & (TopFrame - 9) & " Tm (Normal Value) Tj")
                 sb.AppendLine("ET")
                 ' draw rectangle for styling ( simple border)
@@ -431,10 +431,10 @@ Public Class GeneratePDF_WLH
             If part2 <> "" Then
                 sb.AppendLine("1 0 0 1 " & (col1X) & " " & (TopFrame - 23) & " Tm (" & PdfEscape(part2) & ") Tj")
             End If
-            Dim centerXb As Integer = col2X + (COL_WIDTH_res \ 2) - Math.Min((If(v IsNot Nothing, v.Length, 0) * 3), COL_WIDTH_res \ 2)
-            Dim centerYb As Integer = col3X + (COL_WIDTH_fl \ 2) - Math.Min((If(fl IsNot Nothing, fl.Length, 0) * 3), COL_WIDTH_fl \ 2)
-            sb.AppendLine("1 0 0 1 " & (centerXb) & " " & (TopFrame - 9) & " Tm (" & PdfEscape(v) & ") Tj") ' reading
-            sb.AppendLine("1 0 0 1 " & (centerYb) & " " & (TopFrame - 9) & " Tm (" & PdfEscape(fl) & ") Tj") ' flag
+            Dim readingX As Integer = col2X + (COL_WIDTH_res \ 2) - Math.Min((If(v IsNot Nothing, v.Length, 0) * 3), COL_WIDTH_res \ 2)
+            Dim flagTextX As Integer = col3X + (COL_WIDTH_fl \ 2) - Math.Min((If(fl IsNot Nothing, fl.Length, 0) * 3), COL_WIDTH_fl \ 2)
+            sb.AppendLine("1 0 0 1 " & (readingX) & " " & (TopFrame - 9) & " Tm (" & PdfEscape(v) & ") Tj") ' reading
+            sb.AppendLine("1 0 0 1 " & (flagTextX) & " " & (TopFrame - 9) & " Tm (" & PdfEscape(fl) & ") Tj") ' flag
             sb.AppendLine("1 0 0 1 " & (col4X) & " " & (TopFrame - 9) & " Tm (" & PdfEscape(nor) & ") Tj") ' normal/ reference value
             sb.AppendLine("ET")
 
@@ -511,11 +511,11 @@ Public Class GeneratePDF_WLH
                 TopFrame = TopFrame - 20
 
                 ' Subheading Report Category 
-                reportCenter = "** Test Investigation Report **"
-                reportcentre = pageCenter - Math.Min(reportCenter.Length * 3, usableWidth \ 2)
+                titleText = "** Test Investigation Report **"
+                titleX = pageCenter - Math.Min(titleText.Length * 3, usableWidth \ 2)
                 sb.AppendLine("BT")
                 sb.AppendLine("/F1 12 Tf")
-                sb.AppendLine("1 0 0.2 1 " & (reportcentre) & " " & (TopFrame - 12) & " Tm (" & PdfEscape(reportCenter) & ") Tj")
+                sb.AppendLine("1 0 0.2 1 " & (titleX) & " " & (TopFrame - 12) & " Tm (" & PdfEscape(titleText) & ") Tj")
                 sb.AppendLine("ET")
 
                 ' move down
@@ -553,11 +553,11 @@ Public Class GeneratePDF_WLH
                     sb.AppendLine("BT")
                     sb.AppendLine("/F1 11 Tf")
                     sb.AppendLine("0 0 0.7 rg") ' hex 0000B3 = rgb(0,0,0.7)
-                    Dim centerX12 As Integer = col2X + (COL_WIDTH_res \ 2) - Math.Min("Result".Length * 3, COL_WIDTH_res \ 2)
-                    Dim centerY21 As Integer = col3X + (COL_WIDTH_fl \ 2) - Math.Min("Flag".Length * 3, COL_WIDTH_fl \ 2)
+                    Dim resultX1 As Integer = col2X + (COL_WIDTH_res \ 2) - Math.Min("Result".Length * 3, COL_WIDTH_res \ 2)
+                    Dim flagX1 As Integer = col3X + (COL_WIDTH_fl \ 2) - Math.Min("Flag".Length * 3, COL_WIDTH_fl \ 2)
                     sb.AppendLine("1 0 0 1 " & (col1X) & " " & (TopFrame - 9) & " Tm (Investigation) Tj")
-                    sb.AppendLine("1 0 0 1 " & (centerX12) & " " & (TopFrame - 9) & " Tm (Result) Tj")
-                    sb.AppendLine("1 0 0 1 " & (centerY21) & " " & (TopFrame - 9) & " Tm (Flag) Tj")
+                    sb.AppendLine("1 0 0 1 " & (resultX1) & " " & (TopFrame - 9) & " Tm (Result) Tj")
+                    sb.AppendLine("1 0 0 1 " & (flagX1) & " " & (TopFrame - 9) & " Tm (Flag) Tj")
                     sb.AppendLine("1 0 0 1 " & (col4X) & " " & (TopFrame - 9) & " Tm (Normal Value) Tj")
                     sb.AppendLine("ET")
                     ' draw rectangle for styling ( simple border)
@@ -590,7 +590,7 @@ Public Class GeneratePDF_WLH
         Dim pageCount As Integer = pageContents.Length
 
         ' Build per-page PDF strings and add footers; collect page bodies into a list
-        Dim fxy As String = DateTime.Now.ToString("dd-MMM-yy h:mm:ss tt")
+        Dim currenttime As String = DateTime.Now.ToString("dd-MMM-yy h:mm:ss tt")
         Dim pageBodies As New List(Of Byte())
 
         For p As Integer = 0 To pageCount - 1
@@ -608,22 +608,21 @@ Public Class GeneratePDF_WLH
             ' date
             pageSb.AppendLine("BT")
             pageSb.AppendLine("/F1 8 Tf")
-            pageSb.AppendLine("1 0 0 1 " & (pageLeft) & " " & (pageBottomLimit - 10) & " Tm (" & PdfEscape(fxy) & ") Tj")
+            pageSb.AppendLine("1 0 0 1 " & (pageLeft) & " " & (pageBottomLimit - 10) & " Tm (" & PdfEscape(currenttime) & ") Tj")
             pageSb.AppendLine("ET")
             ' centre Page no and count 
-            Dim lxy As String = "Page "
-            Dim cxy As String = lxy & (p + 1).ToString() & "/" & pageCount.ToString()
-            Dim tx1 As Integer = pageCenter - Math.Min(cxy.Length * 3, usableWidth \ 2)
+            Dim pageText As String = "Page " & (p + 1).ToString() & "/" & pageCount.ToString()
+            Dim tx1 As Integer = pageCenter - Math.Min(pageText.Length * 3, usableWidth \ 2)
             pageSb.AppendLine("BT")
             pageSb.AppendLine("/F1 8 Tf")
-            pageSb.AppendLine("1 0 0 1 " & (tx1) & " " & (pageBottomLimit) & " Tm (" & PdfEscape(cxy) & ") Tj")
+            pageSb.AppendLine("1 0 0 1 " & (tx1) & " " & (pageBottomLimit) & " Tm (" & PdfEscape(pageText) & ") Tj")
             pageSb.AppendLine("ET")
             ' signature block at right
-            Dim rxr As Integer = pageRight - pageRightMargin - 140
-            If rxr < pageLeft Then rxr = pageLeft
+            Dim signX As Integer = pageRight - pageRightMargin - 140
+            If signX < pageLeft Then signX = pageLeft
             pageSb.AppendLine("BT")
             pageSb.AppendLine("/F1 8 Tf")
-            pageSb.AppendLine("1 0 0 1 " & (rxr) & " " & (pageBottomLimit) & " Tm (" & PdfEscape(sign) & ") Tj")
+            pageSb.AppendLine("1 0 0 1 " & (signX) & " " & (pageBottomLimit) & " Tm (" & PdfEscape(sign) & ") Tj")
             pageSb.AppendLine("ET")
 
 
@@ -659,16 +658,16 @@ Public Class GeneratePDF_WLH
         Dim numObjs As Integer = firstContentObj + n - 1
 
         ' Track offsets
-        Dim pofl(numObjs) As Integer
-        pofl(0) = 0
+        Dim offsets(numObjs) As Integer
+        offsets(0) = 0
 
         ' Write Catalog
-        pofl(objCatalog) = CInt(_buf.Position)
+        offsets(objCatalog) = CInt(_buf.Position)
         _w.Write(objCatalog & " 0 obj" & Chr(10) & "<< /Type /Catalog /Pages " & objPages & " 0 R >>" & Chr(10) & "endobj" & Chr(10))
         _w.Flush()
 
         ' Build Page kid list
-        pofl(objPages) = CInt(_buf.Position)
+        offsets(objPages) = CInt(_buf.Position)
         Dim kidsSb As New StringBuilder()
         For i As Integer = 0 To n - 1
             kidsSb.Append((firstPageObj + i).ToString() & " 0 R ")
@@ -679,16 +678,15 @@ Public Class GeneratePDF_WLH
         ' Write Page objects (each references its content object and the font)
         For i As Integer = 0 To n - 1
             Dim pobj As Integer = firstPageObj + i
-            pofl(pobj) = CInt(_buf.Position)
+            offsets(pobj) = CInt(_buf.Position)
             Dim contObj As Integer = firstContentObj + i
-            ' MediaBox 595 x 842 is A4 in points and must stay in step with pageRight and
-            ' pageBottom, which the layout uses.
-            _w.Write(pobj & " 0 obj" & Chr(10) & "<< /Type /Page /Parent " & objPages & " 0 R /MediaBox [0 0 595 842] /Resources << /Font << /F1 " & fontObj & " 0 R >> >> /Contents " & contObj & " 0 R >>" & Chr(10) & "endobj" & Chr(10))
+            ' The MediaBox is the A4 page the layout uses: pageRight by pageBottom points.
+            _w.Write(pobj & " 0 obj" & Chr(10) & "<< /Type /Page /Parent " & objPages & " 0 R /MediaBox [0 0 " & pageRight & " " & pageBottom & "] /Resources << /Font << /F1 " & fontObj & " 0 R >> >> /Contents " & contObj & " 0 R >>" & Chr(10) & "endobj" & Chr(10))
             _w.Flush()
         Next
 
         ' Write Font object
-        pofl(fontObj) = CInt(_buf.Position)
+        offsets(fontObj) = CInt(_buf.Position)
         ' Helvetica is one of the standard Type1 fonts, so no font file is embedded.
         _w.Write(fontObj & " 0 obj" & Chr(10) & "<< /Type /Font /Subtype /Type1 /BaseFont /Helvetica >>" & Chr(10) & "endobj" & Chr(10))
         _w.Flush()
@@ -696,7 +694,7 @@ Public Class GeneratePDF_WLH
         ' Write content stream objects
         For i As Integer = 0 To n - 1
             Dim contObj As Integer = firstContentObj + i
-            pofl(contObj) = CInt(_buf.Position)
+            offsets(contObj) = CInt(_buf.Position)
             Dim bodyBytes() As Byte = pageBodies(i)
             ' /Length is the byte count of the ASCII body only, not counting the LF after "stream"
             ' or the LF before "endstream".
@@ -719,7 +717,7 @@ Public Class GeneratePDF_WLH
             ' Each xref entry must be exactly 20 bytes: a ten-digit offset, a space, a five-digit
             ' generation, a space and the type letter, then a space plus a single LF as the
             ' two-byte end of line.
-            _w.Write(pofl(oi).ToString("0000000000") & " 00000 n " & Chr(10))
+            _w.Write(offsets(oi).ToString("0000000000") & " 00000 n " & Chr(10))
         Next
 
         ' trailer
