@@ -65,7 +65,7 @@ Public Class GeneratePDFSample1
         End If
 
         Dim comname As String = If(com.Rows.Count > 0, Convert.ToString(com.Rows(0)("com_name")), "")
-        Dim comratio As String = If(com.Rows.Count > 0, Convert.ToString(com.Rows(0)("com_last")), "")
+        Dim comlast As String = If(com.Rows.Count > 0, Convert.ToString(com.Rows(0)("com_last")), "")
         Dim comaddress As String = If(com.Rows.Count > 0, Convert.ToString(com.Rows(0)("address")), "")
         Dim commobile As String = If(com.Rows.Count > 0, Convert.ToString(com.Rows(0)("contact")), "")
         Dim commobile_alt As String = If(com.Rows.Count > 0, Convert.ToString(com.Rows(0)("contact2")), "")
@@ -236,7 +236,7 @@ Public Class GeneratePDFSample1
                              ' the lines present, the steps the lines are drawn down by.
                              Dim headerTextH As Integer = 0
                              If Not String.IsNullOrEmpty(comname) Then headerTextH += CInt(comfont_size)
-                             If Not String.IsNullOrEmpty(comratio) Then headerTextH += CInt(commfsizelast)
+                             If Not String.IsNullOrEmpty(comlast) Then headerTextH += CInt(commfsizelast)
                              If Not String.IsNullOrEmpty(comaddress) Then headerTextH += CInt(commfsizeother)
 
                              Dim contactLine As String = ""
@@ -309,12 +309,12 @@ Public Class GeneratePDFSample1
                                  textY = textY - CInt(comfont_size)
                              End If
 
-                             If Not String.IsNullOrEmpty(comratio) Then
-                                 Dim lastX As Integer = centerLast(comratio, commfsizelast)
+                             If Not String.IsNullOrEmpty(comlast) Then
+                                 Dim lastX As Integer = centerLast(comlast, commfsizelast)
                                  sb.AppendLine("BT")
                                  sb.AppendLine(commfcolorlast & " rg")
                                  sb.AppendLine("/F0 " & commfsizelast.ToString(System.Globalization.CultureInfo.InvariantCulture) & " Tf")
-                                 sb.AppendLine("1 0 0 1 " & lastX & " " & (textY - CInt(commfsizelast)) & " Tm (" & PdfEscape(comratio) & ") Tj")
+                                 sb.AppendLine("1 0 0 1 " & lastX & " " & (textY - CInt(commfsizelast)) & " Tm (" & PdfEscape(comlast) & ") Tj")
                                  sb.AppendLine("ET")
                                  textY = textY - CInt(commfsizelast)
                              End If
@@ -464,28 +464,28 @@ Public Class GeneratePDFSample1
 
         curY = curY - 18
 
-        Dim hosX As Integer = leftMargin
-        Dim hosNr As Integer = 195
-        Dim hosCaseVal As Integer = 113
-        Dim hosFlag As Integer = 51
+        Dim investigationX As Integer = leftMargin
+        Dim investigationW As Integer = 195
+        Dim resultW As Integer = 113
+        Dim flagW As Integer = 51
 
         ' Moves 15% of the result column into the investigation column twice, rounding with CType:
         ' first 17 pt, then 14 pt. The final widths are 226 (investigation), 82 (result), 51
         ' (flag) and 180 (normal value).
-        Dim hosNrPaddingL As Integer = CType(hosCaseVal * 0.15, Integer)
-        hosNr += hosNrPaddingL
-        hosCaseVal -= hosNrPaddingL
+        Dim investigationPadL As Integer = CType(resultW * 0.15, Integer)
+        investigationW += investigationPadL
+        resultW -= investigationPadL
 
-        Dim hosNrPaddingR As Integer = CType(hosCaseVal * 0.15, Integer)
-        hosNr += hosNrPaddingR
-        hosCaseVal -= hosNrPaddingR
+        Dim investigationPadR As Integer = CType(resultW * 0.15, Integer)
+        investigationW += investigationPadR
+        resultW -= investigationPadR
 
-        Dim hosCaseValX As Integer = leftMargin + hosNr
-        Dim hosFlagX As Integer = hosCaseValX + hosCaseVal
-        Dim hosNRX As Integer = hosFlagX + hosFlag
+        Dim resultColX As Integer = leftMargin + investigationW
+        Dim flagColX As Integer = resultColX + resultW
+        Dim normalX As Integer = flagColX + flagW
         ' The normal-value column takes what remains, so the table ends at the right margin (28 +
         ' 539).
-        Dim hosNrW As Integer = usableWidth - (hosNr + hosCaseVal + hosFlag)
+        Dim normalW As Integer = usableWidth - (investigationW + resultW + flagW)
 
         Dim rows As DataView = details.DefaultView
         ' Rows are regrouped by category, replacing the rp_id order from the query; rp_id still
@@ -585,30 +585,29 @@ Public Class GeneratePDFSample1
 
 
                 content.AppendLine("0.85 0.95 1 rg")
-                content.AppendLine(hosX & " " & (curY - 12) & " " & hosNr & " 14 re f")
-                content.AppendLine(hosCaseValX & " " & (curY - 12) & " " & hosCaseVal & " 14 re f")
-                content.AppendLine(hosFlagX & " " & (curY - 12) & " " & hosFlag & " 14 re f")
-                content.AppendLine(hosNRX & " " & (curY - 12) & " " & hosNrW & " 14 re f")
+                content.AppendLine(investigationX & " " & (curY - 12) & " " & investigationW & " 14 re f")
+                content.AppendLine(resultColX & " " & (curY - 12) & " " & resultW & " 14 re f")
+                content.AppendLine(flagColX & " " & (curY - 12) & " " & flagW & " 14 re f")
+                content.AppendLine(normalX & " " & (curY - 12) & " " & normalW & " 14 re f")
 
 
                 content.AppendLine("0 0 0 rg")
                 content.AppendLine("BT")
                 content.AppendLine("/F1 11 Tf")
                 content.AppendLine("0 0 0.7 rg")
-                Dim investigationt As String = "Investigation"
-                Dim resultx As Integer = hosCaseValX + (hosCaseVal \ 2) - System.Math.Min("Result".Length * 3, hosCaseVal \ 2)
-                Dim flagx As Integer = hosFlagX + (hosFlag \ 2) - System.Math.Min("Flag".Length * 3, hosFlag \ 2)
-                content.AppendLine("1 0 0 1 " & hosX & " " & (curY - 9) & " Tm (" & investigationt & ") Tj")
+                Dim resultx As Integer = resultColX + (resultW \ 2) - System.Math.Min("Result".Length * 3, resultW \ 2)
+                Dim flagx As Integer = flagColX + (flagW \ 2) - System.Math.Min("Flag".Length * 3, flagW \ 2)
+                content.AppendLine("1 0 0 1 " & investigationX & " " & (curY - 9) & " Tm (Investigation) Tj")
                 content.AppendLine("1 0 0 1 " & resultx & " " & (curY - 9) & " Tm (Result) Tj")
                 content.AppendLine("1 0 0 1 " & flagx & " " & (curY - 9) & " Tm (Flag) Tj")
-                content.AppendLine("1 0 0 1 " & hosNRX & " " & (curY - 9) & " Tm (Normal Value) Tj")
+                content.AppendLine("1 0 0 1 " & normalX & " " & (curY - 9) & " Tm (Normal Value) Tj")
                 content.AppendLine("ET")
 
                 content.AppendLine("0 0 0 rg 0 0 0 RG")         ' black lines
-                content.AppendLine(hosX & " " & (curY - 12) & " " & hosNr & " 14 re S")
-                content.AppendLine(hosCaseValX & " " & (curY - 12) & " " & hosCaseVal & " 14 re S")
-                content.AppendLine(hosFlagX & " " & (curY - 12) & " " & hosFlag & " 14 re S")
-                content.AppendLine(hosNRX & " " & (curY - 12) & " " & hosNrW & " 14 re S")
+                content.AppendLine(investigationX & " " & (curY - 12) & " " & investigationW & " 14 re S")
+                content.AppendLine(resultColX & " " & (curY - 12) & " " & resultW & " 14 re S")
+                content.AppendLine(flagColX & " " & (curY - 12) & " " & flagW & " 14 re S")
+                content.AppendLine(normalX & " " & (curY - 12) & " " & normalW & " 14 re S")
 
 
                 curY = curY - 22
@@ -639,34 +638,34 @@ Public Class GeneratePDFSample1
 
             content.AppendLine("BT")
             content.AppendLine("/F1 10 Tf")
-            content.AppendLine("1 0 0 1 " & hosX & " " & (curY - 9) & " Tm (" & PdfEscape(testpart1) & ") Tj")
+            content.AppendLine("1 0 0 1 " & investigationX & " " & (curY - 9) & " Tm (" & PdfEscape(testpart1) & ") Tj")
             If testpart2 <> "" Then
-                content.AppendLine("1 0 0 1 " & hosX & " " & (curY - 23) & " Tm (" & PdfEscape(testpart2) & ") Tj")
+                content.AppendLine("1 0 0 1 " & investigationX & " " & (curY - 23) & " Tm (" & PdfEscape(testpart2) & ") Tj")
             End If
             ' Centres the reading in its column at about 6 pt per character; a long value is
             ' clamped to start at the column's left edge. Example: "12.5" in the 82 pt column
             ' starts at 254 + 41 - 12 = 283.
-            Dim bTextX As Integer = hosCaseValX + (hosCaseVal \ 2) - System.Math.Min(If(breading IsNot Nothing, breading.Length, 0) * 3, (hosCaseVal \ 2))
-            Dim optionX As Integer = hosFlagX + (hosFlag \ 2) - System.Math.Min(If(bflag IsNot Nothing, bflag.Length, 0) * 3, (hosFlag \ 2))
-            content.AppendLine("1 0 0 1 " & bTextX & " " & (curY - 9) & " Tm (" & PdfEscape(breading) & ") Tj")
-            content.AppendLine("1 0 0 1 " & optionX & " " & (curY - 9) & " Tm (" & PdfEscape(bflag) & ") Tj")
-            content.AppendLine("1 0 0 1 " & hosNRX & " " & (curY - 9) & " Tm (" & PdfEscape(bnr) & ") Tj")
+            Dim readingX As Integer = resultColX + (resultW \ 2) - System.Math.Min(If(breading IsNot Nothing, breading.Length, 0) * 3, (resultW \ 2))
+            Dim flagTextX As Integer = flagColX + (flagW \ 2) - System.Math.Min(If(bflag IsNot Nothing, bflag.Length, 0) * 3, (flagW \ 2))
+            content.AppendLine("1 0 0 1 " & readingX & " " & (curY - 9) & " Tm (" & PdfEscape(breading) & ") Tj")
+            content.AppendLine("1 0 0 1 " & flagTextX & " " & (curY - 9) & " Tm (" & PdfEscape(bflag) & ") Tj")
+            content.AppendLine("1 0 0 1 " & normalX & " " & (curY - 9) & " Tm (" & PdfEscape(bnr) & ") Tj")
             content.AppendLine("ET")
 
             ' Boxes span from 2 pt above curY to rowHt - 2 below it, framing the text baseline at
             ' curY - 9.
-            content.AppendLine(hosX & " " & (curY - (rowHt - 2)) & " " & hosNr & " " & rowHt & " re S")
-            content.AppendLine(hosCaseValX & " " & (curY - (rowHt - 2)) & " " & hosCaseVal & " " & rowHt & " re S")
-            content.AppendLine(hosFlagX & " " & (curY - (rowHt - 2)) & " " & hosFlag & " " & rowHt & " re S")
-            content.AppendLine(hosNRX & " " & (curY - (rowHt - 2)) & " " & hosNrW & " " & rowHt & " re S")
+            content.AppendLine(investigationX & " " & (curY - (rowHt - 2)) & " " & investigationW & " " & rowHt & " re S")
+            content.AppendLine(resultColX & " " & (curY - (rowHt - 2)) & " " & resultW & " " & rowHt & " re S")
+            content.AppendLine(flagColX & " " & (curY - (rowHt - 2)) & " " & flagW & " " & rowHt & " re S")
+            content.AppendLine(normalX & " " & (curY - (rowHt - 2)) & " " & normalW & " " & rowHt & " re S")
 
             curY = curY - rowHt
 
             ' A closing rule follows the last row of each category, including the last row
             ' overall.
-            Dim nextB As Boolean = (i = rows.Count - 1) OrElse Not String.Equals(Convert.ToString(rows(i + 1)("cat_name")), bcat, StringComparison.OrdinalIgnoreCase)
+            Dim categoryEnds As Boolean = (i = rows.Count - 1) OrElse Not String.Equals(Convert.ToString(rows(i + 1)("cat_name")), bcat, StringComparison.OrdinalIgnoreCase)
 
-            If nextB Then
+            If categoryEnds Then
                 content.AppendLine(leftMargin & " " & (curY - 4) & " m " & (rightLimit - rightMargin) & " " & (curY - 4) & " l S")
                 curY = curY - 10
             End If
@@ -729,7 +728,7 @@ Public Class GeneratePDFSample1
                 curY = curY - 18
 
                 ' The category's heading and table header go on only when its rows do.
-                If Not nextB Then
+                If Not categoryEnds Then
                     Dim headerCatY1 As Integer = curY
 
                     content.AppendLine("0.9 0.9 0.9 rg")
@@ -745,29 +744,28 @@ Public Class GeneratePDFSample1
                     curY = curY - 18
 
                     content.AppendLine("0.85 0.95 1 rg")
-                    content.AppendLine(hosX & " " & (curY - 12) & " " & hosNr & " 14 re f")
-                    content.AppendLine(hosCaseValX & " " & (curY - 12) & " " & hosCaseVal & " 14 re f")
-                    content.AppendLine(hosFlagX & " " & (curY - 12) & " " & hosFlag & " 14 re f")
-                    content.AppendLine(hosNRX & " " & (curY - 12) & " " & hosNrW & " 14 re f")
+                    content.AppendLine(investigationX & " " & (curY - 12) & " " & investigationW & " 14 re f")
+                    content.AppendLine(resultColX & " " & (curY - 12) & " " & resultW & " 14 re f")
+                    content.AppendLine(flagColX & " " & (curY - 12) & " " & flagW & " 14 re f")
+                    content.AppendLine(normalX & " " & (curY - 12) & " " & normalW & " 14 re f")
 
                     content.AppendLine("0 0 0 rg")
                     content.AppendLine("BT")
                     content.AppendLine("/F1 11 Tf")
                     content.AppendLine("0 0 0.7 rg")
-                    Dim investigationt1 As String = "Investigation"
-                    Dim resultx1 As Integer = hosCaseValX + (hosCaseVal \ 2) - System.Math.Min("Result".Length * 3, hosCaseVal \ 2)
-                    Dim flagx1 As Integer = hosFlagX + (hosFlag \ 2) - System.Math.Min("Flag".Length * 3, hosFlag \ 2)
-                    content.AppendLine("1 0 0 1 " & hosX & " " & (curY - 9) & " Tm (" & investigationt1 & ") Tj")
+                    Dim resultx1 As Integer = resultColX + (resultW \ 2) - System.Math.Min("Result".Length * 3, resultW \ 2)
+                    Dim flagx1 As Integer = flagColX + (flagW \ 2) - System.Math.Min("Flag".Length * 3, flagW \ 2)
+                    content.AppendLine("1 0 0 1 " & investigationX & " " & (curY - 9) & " Tm (Investigation) Tj")
                     content.AppendLine("1 0 0 1 " & resultx1 & " " & (curY - 9) & " Tm (Result) Tj")
                     content.AppendLine("1 0 0 1 " & flagx1 & " " & (curY - 9) & " Tm (Flag) Tj")
-                    content.AppendLine("1 0 0 1 " & hosNRX & " " & (curY - 9) & " Tm (Normal Value) Tj")
+                    content.AppendLine("1 0 0 1 " & normalX & " " & (curY - 9) & " Tm (Normal Value) Tj")
                     content.AppendLine("ET")
 
                     content.AppendLine("0 0 0 rg 0 0 0 RG")        '  black line bottom
-                    content.AppendLine(hosX & " " & (curY - 12) & " " & hosNr & " 14 re S")
-                    content.AppendLine(hosCaseValX & " " & (curY - 12) & " " & hosCaseVal & " 14 re S")
-                    content.AppendLine(hosFlagX & " " & (curY - 12) & " " & hosFlag & " 14 re S")
-                    content.AppendLine(hosNRX & " " & (curY - 12) & " " & hosNrW & " 14 re S")
+                    content.AppendLine(investigationX & " " & (curY - 12) & " " & investigationW & " 14 re S")
+                    content.AppendLine(resultColX & " " & (curY - 12) & " " & resultW & " 14 re S")
+                    content.AppendLine(flagColX & " " & (curY - 12) & " " & flagW & " 14 re S")
+                    content.AppendLine(normalX & " " & (curY - 12) & " " & normalW & " 14 re S")
                     curY = curY - 22
                 End If
             End If
@@ -819,11 +817,11 @@ Public Class GeneratePDFSample1
             stream.AppendLine("1 0 0 1 " & footerX & " " & margin & " Tm (" & PdfEscape(pageText) & ") Tj")
             stream.AppendLine("ET")
 
-            Dim sx1 As Integer = rightLimit - rightMargin - 140
-            If sx1 < leftMargin Then sx1 = leftMargin
+            Dim signX As Integer = rightLimit - rightMargin - 140
+            If signX < leftMargin Then signX = leftMargin
             stream.AppendLine("BT")
             stream.AppendLine("/F1 8 Tf")
-            stream.AppendLine("1 0 0 1 " & sx1 & " " & margin & " Tm (" & PdfEscape(com_sign) & ") Tj")
+            stream.AppendLine("1 0 0 1 " & signX & " " & margin & " Tm (" & PdfEscape(com_sign) & ") Tj")
             stream.AppendLine("ET")
 
             ' ASCII gives one byte per character, so b.Length below is the exact /Length.
@@ -952,7 +950,7 @@ Public Class GeneratePDFSample1
             If xobjectsRes <> "" Then fontRes &= " /XObject << " & xobjectsRes & " >>"
 
             sWriter.Write(objPage & " 0 obj" & vbLf)
-            sWriter.Write("<< /Type /Page /Parent " & objPages & " 0 R /MediaBox [0 0 595 842] /Resources << " & fontRes & " >> /Contents " & objContent & " 0 R >>" & vbLf & "endobj" & vbLf)
+            sWriter.Write("<< /Type /Page /Parent " & objPages & " 0 R /MediaBox [0 0 " & rightLimit & " " & pageTop & "] /Resources << " & fontRes & " >> /Contents " & objContent & " 0 R >>" & vbLf & "endobj" & vbLf)
             sWriter.Flush()
         Next
 
