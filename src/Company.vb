@@ -86,7 +86,7 @@ Public Class Company
         End Try
     End Sub
 
-    Private Sub Patient_Entry_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
+    Private Sub Company_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
         If e.KeyCode = Keys.Enter Then
             e.SuppressKeyPress = True ' prevent default beep or newline
             ' Enter moves focus to the next control in tab order, the same as pressing Tab.

@@ -1,7 +1,6 @@
 Imports System.Drawing.Printing
 Imports System.IO
 Imports System.Data.OleDb
-Imports Microsoft
 Imports System.Linq
 
 Imports Microsoft.Reporting.WinForms
@@ -28,12 +27,8 @@ Public Class bill_generate
     ''' </summary>
     Sub reg_no()
         Dim regNumber As Integer
-        Dim regText As String
-        regText = searchform.TextBox1.Text
-        regText = regText.Substring(0)
-        If Not Integer.TryParse(regText, regNumber) Then Return
-        regText = regNumber.ToString("") & ""
-        TextBox1.Text = regText
+        If Not Integer.TryParse(searchform.TextBox1.Text, regNumber) Then Return
+        TextBox1.Text = regNumber.ToString()
     End Sub
 
     Private Sub EToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles EToolStripMenuItem.Click
@@ -89,13 +84,10 @@ Public Class bill_generate
     End Sub
 
     Private Sub patientdata()
-        Dim bc As String
         Try
-            bc = searchform.TextBox1.Text
-
             ' OLE DB binds "?" placeholders by position, so the parameter name here is ignored.
             Using SelectCommand As New OleDbCommand("select * from report_master where reg_no = ?", SQL.con)
-                SelectCommand.Parameters.AddWithValue("@reg_no", bc)
+                SelectCommand.Parameters.AddWithValue("@reg_no", searchform.TextBox1.Text)
                 SelectCommand.CommandType = CommandType.Text
                 SelectCommand.Connection = SQL.con
                 SQL.con.Open()
@@ -203,9 +195,8 @@ Public Class bill_generate
     ''' 5 is price, and updategrid and the delete handler read those same cells.
     ''' </summary>
     Private Sub grid()
-        Dim bc As String = searchform.TextBox1.Text
         cmd = New OleDbCommand("Select * from bill where reg_no = ?", SQL.con)
-        cmd.Parameters.AddWithValue("@reg_no", bc)
+        cmd.Parameters.AddWithValue("@reg_no", searchform.TextBox1.Text)
 
         Dim da = New OleDbDataAdapter
         da.SelectCommand = cmd

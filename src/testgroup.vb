@@ -19,7 +19,7 @@ Public Class testgroup
         Label5.Visible = False
     End Sub
 
-    Private Sub Patient_Entry_KeyDown(sender As Object, e As KeyEventArgs) Handles MyBase.KeyDown
+    Private Sub testgroup_KeyDown(sender As Object, e As KeyEventArgs) Handles MyBase.KeyDown
         If e.KeyCode = Keys.Enter Then
             e.SuppressKeyPress = True
             SendKeys.Send("{TAB}")

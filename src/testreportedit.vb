@@ -26,7 +26,7 @@ Public Class testreportedit
     ''' KeyPreview lets the form see Enter first, and Enter is turned into Tab so focus moves to the
     ''' next field.
     ''' </summary>
-    Private Sub Patient_Entry_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub testreportedit_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Enter Then
             e.SuppressKeyPress = True
             SendKeys.Send("{TAB}")
@@ -45,13 +45,13 @@ Public Class testreportedit
         adapter.SelectCommand = cmd
         adapter.Fill(table)
         DataGridView1.DataSource = table
-        DataGridView1.Columns(0).Visible() = False
-        DataGridView1.Columns(1).Visible() = False
+        DataGridView1.Columns(0).Visible = False
+        DataGridView1.Columns(1).Visible = False
         DataGridView1.Columns(2).ReadOnly = True
         DataGridView1.Columns(3).ReadOnly = True
-        DataGridView1.Columns(5).Visible() = False
-        DataGridView1.Columns(7).Visible() = False
-        DataGridView1.Columns(8).Visible() = False
+        DataGridView1.Columns(5).Visible = False
+        DataGridView1.Columns(7).Visible = False
+        DataGridView1.Columns(8).Visible = False
         DataGridView1.Columns(2).HeaderText = "INVESTIGATION"
         DataGridView1.Columns(3).HeaderText = "NORMAL VALUE"
         DataGridView1.Columns(4).HeaderText = "RESULT"
@@ -145,17 +145,13 @@ Public Class testreportedit
             MessageBox.Show("Select Report First")
             Return
         End If
-        str = str.Substring(0)
         If Not Integer.TryParse(str, regNumber) Then Return
-        str = regNumber.ToString("") & "" 'Convert to String
-        TextBox1.Text = str
+        TextBox1.Text = regNumber.ToString()
     End Sub
     Private Sub patientdata()
         Try
-            Dim abc As String
-            abc = searchform.TextBox1.Text
             Using cmd As New OleDbCommand("select * from report_master where reg_no =@reg_no", SQL.con)
-                cmd.Parameters.AddWithValue("reg_no", abc)
+                cmd.Parameters.AddWithValue("reg_no", searchform.TextBox1.Text)
                 cmd.CommandType = CommandType.Text
                 cmd.Connection = SQL.con
                 SQL.con.Open()
@@ -190,14 +186,14 @@ Public Class testreportedit
         adapter.SelectCommand = cmd
         adapter.Fill(table)
         DataGridView3.DataSource = table
-        DataGridView3.Columns(0).Visible() = False
-        DataGridView3.Columns(1).Visible() = False
-        DataGridView3.Columns(2).Visible() = False
+        DataGridView3.Columns(0).Visible = False
+        DataGridView3.Columns(1).Visible = False
+        DataGridView3.Columns(2).Visible = False
         DataGridView3.Columns(3).ReadOnly = True
         DataGridView3.Columns(4).ReadOnly = True
         DataGridView3.Columns(6).ReadOnly = True
-        DataGridView3.Columns(8).Visible() = False
-        DataGridView3.Columns(9).Visible() = False
+        DataGridView3.Columns(8).Visible = False
+        DataGridView3.Columns(9).Visible = False
         DataGridView3.Columns(3).HeaderText = "CATEGORY"
         DataGridView3.Columns(4).HeaderText = "TEST"
         DataGridView3.Columns(5).HeaderText = "READING"
