@@ -26,8 +26,6 @@ Public Class GeneratePDF
         Dim da As New OleDbDataAdapter(cmd)
         da.Fill(tbl_config)
       End Using
-    Catch ex As Exception
-      Throw
     Finally
       ' This runs even when a query throws, so the shared connection is always left closed.
       If sql.con.State = ConnectionState.Open Then
@@ -63,14 +61,14 @@ Public Class GeneratePDF
 
     ' Defaults to the temp folder, so reg_no 1045 gives 1045.pdf there. An existing file is
     ' overwritten.
-    Dim exp As String = If(String.IsNullOrEmpty(outputPath), Path.Combine(Path.GetTempPath(), reg_no & ".pdf"), outputPath)
+    Dim outPath As String = If(String.IsNullOrEmpty(outputPath), Path.Combine(Path.GetTempPath(), reg_no & ".pdf"), outputPath)
 
-    Using fs As New FileStream(exp, FileMode.Create)
+    Using fs As New FileStream(outPath, FileMode.Create)
       fs.Write(pdf, 0, pdf.Length)
     End Using
 
     If openAfter Then
-      Process.Start(exp)
+      Process.Start(outPath)
     End If
   End Sub
 End Class

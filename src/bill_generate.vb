@@ -380,8 +380,7 @@ Public Class bill_generate
         End If
 
         Dim reportAuto As New LocalReport
-        Dim reportPathAuto As String = BillManual.ReportViewer1.LocalReport.ReportPath
-        reportAuto.ReportPath = reportPathAuto
+        reportAuto.ReportPath = BillManual.ReportViewer1.LocalReport.ReportPath
 
         reportAuto.DataSources.Add(New ReportDataSource("DataSet1", dt))
         reportAuto.DataSources.Add(New ReportDataSource("basic_data_set", dt2))
